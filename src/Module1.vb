@@ -11,7 +11,6 @@ Module kuzisys
     Public DemID As String
     Public IDST As String
 
-    Public Declare Function timeGetTime Lib "winmm.dll" () As Long
 
     Public Function TMwaitMM(ByVal NM As Long) As Boolean
         Dim NOW As Long
@@ -57,7 +56,6 @@ End Module
 
 Module kuziuty
 
-    Private Declare Function mciSendString Lib "winmm.dll" Alias "mciSendStringA" (ByVal lpstrCommand As String, ByVal lpstrReturnString As String, ByVal uReturnLength As Integer, ByVal hwndCallback As Integer) As Integer
     'サウンドファイルの長さを調べる
     Public Function SndLength(ByVal NM As Integer) As Long
         '結果を代入する引数

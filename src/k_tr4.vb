@@ -391,7 +391,7 @@ Public Class k_tr4
                 Case 0
                     Me.PIC1.BackColor = System.Drawing.ColorTranslator.FromWin32(C7_Win1)
                 Case 1
-                    BackImg = Image.FromFile(My.Application.Info.DirectoryPath & "\trans7.png")
+                    BackImg = Image.FromFile(My.Application.Info.DirectoryPath & "/trans7.png")
                 Case 2
                     BackImg = Image.FromFile(BackGamFnm)
                     Call PICT_CAL1()
@@ -720,7 +720,7 @@ Exit Sub
             BackGamUse = 1
             ' Transparent mode uses trans7.png from the application folder, reloaded each time
             ' this option is chosen.
-            BackImg = New Bitmap(Image.FromFile(My.Application.Info.DirectoryPath & "\trans7.png"))
+            BackImg = New Bitmap(Image.FromFile(My.Application.Info.DirectoryPath & "/trans7.png"))
             Call Pic1_hyo()
         End If
     End Sub

@@ -71,7 +71,7 @@ Public Class k_tr43
                 Case Is = 0
                     PIC1.BackColor = ColorTranslator.FromWin32(C7_Win1)
                 Case Is = 1
-                    BackImg = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "\trans77.png")
+                    BackImg = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "/trans77.png")
                 Case Is = 2
                     BackImg = System.Drawing.Image.FromFile(BackGamFnm)
             End Select

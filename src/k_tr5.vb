@@ -148,7 +148,7 @@ Public Class k_tr5
             Case 0
                 PIC1.BackColor = ColorTranslator.FromWin32(C7_Win1)
             Case 1
-                BackImg = Image.FromFile(My.Application.Info.DirectoryPath & "\trans7.png")
+                BackImg = Image.FromFile(My.Application.Info.DirectoryPath & "/trans7.png")
             Case 2
                 BackImg = Image.FromFile(BackGamFnm)
         End Select

@@ -23,8 +23,9 @@ Module kzmain
     Public UpFlg As Boolean
 
     ' 全スクリーンの取得(GetSystemMetrics を使用するために必要) --ここから--
+    Public Const SM_CXSCREEN As Integer = 0
+    Public Const SM_CYSCREEN As Integer = 1
 
-    Declare Function GetSystemMetrics Lib "user32" (ByVal nIndex As Integer) As Integer
 
     '　マウスポインタの表示 --ここから--
 
@@ -51,8 +52,16 @@ Module kzmain
     Public StpChk As Boolean
     Public SndUse As Boolean
     Public MSRight As Boolean
+    Public RchUpPtr As Integer       ' リーチ確率(%) Kcnt4 の種類
+    Public RchSyu As Integer         ' リーチ確率(%) その他の種類
 
     Public Kind As Integer       ' 当選種類数
+    ' 確率ADJ の抽選結果
+    Public SDX As Integer
+    Public SDX2 As Integer
+    Public SDX3 As Integer
+    Public StpReachsyu As Integer
+    Public StpFrsh As Boolean
     ''' <summary>
     ''' Arrays declared with 15 hold 16 entries, indexes 0 to 15, so at most 16 kinds fit.
     ''' </summary>
@@ -850,16 +859,23 @@ KanriSetERR:
     ''' 0.167, 0.167, 0.233 and 0.333.
     ''' </summary>
     Public Sub CL_KEISAN_SOK()
+        Dim IC1 As Integer
+
+        For IC1 = 0 To 15
+            KAK2(IC1) = 0
+        Next
+        CL_KEISAN()
+    End Sub
+    ''' <summary>
+    ''' Recomputes Honsuu, Zansuu and the shares KAK3 and KAK4 from the counts, keeping KAK2.
+    ''' </summary>
+    Public Sub CL_KEISAN()
         Dim SyuNo As Integer
         Dim HonSu1 As Long
         Dim HonSu2 As Long
         Dim Ansr1 As Single
         Dim Ansr2 As Single
         Dim IC1 As Integer
-
-        For IC1 = 0 To 15
-            KAK2(IC1) = 0
-        Next
 
         ' Kind must be at least 1. With 0, SyuNo is -1 and KAK3(SyuNo) below is out of range; this
         ' routine has no error handler, so the error goes to the caller. Kind above 16 likewise
@@ -1038,12 +1054,12 @@ DataReadERR:
 
         SPEED_W = 1
         SPEED_H = 1
-        PFNM(0) = My.Application.Info.DirectoryPath & "\sample1.bmp"
-        PFNM(1) = My.Application.Info.DirectoryPath & "\sample2.bmp"
-        PFNM(2) = My.Application.Info.DirectoryPath & "\sample3.bmp"
-        PFNM(3) = My.Application.Info.DirectoryPath & "\sample4.bmp"
-        PFNM(4) = My.Application.Info.DirectoryPath & "\sample5.bmp"
-        PFNM(5) = My.Application.Info.DirectoryPath & "\sample6.bmp"
+        PFNM(0) = My.Application.Info.DirectoryPath & "/sample1.bmp"
+        PFNM(1) = My.Application.Info.DirectoryPath & "/sample2.bmp"
+        PFNM(2) = My.Application.Info.DirectoryPath & "/sample3.bmp"
+        PFNM(3) = My.Application.Info.DirectoryPath & "/sample4.bmp"
+        PFNM(4) = My.Application.Info.DirectoryPath & "/sample5.bmp"
+        PFNM(5) = My.Application.Info.DirectoryPath & "/sample6.bmp"
         PFNM(6) = ""
         PFNM(7) = ""
         PFNM(8) = ""
@@ -1076,12 +1092,12 @@ DataReadERR:
             TrRchPER(i) = 20
         Next
 
-        PFNM2(0) = My.Application.Info.DirectoryPath & "\ww1.bmp"
-        PFNM2(1) = My.Application.Info.DirectoryPath & "\ww2.bmp"
-        PFNM2(2) = My.Application.Info.DirectoryPath & "\ww3.bmp"
-        PFNM2(3) = My.Application.Info.DirectoryPath & "\ww4.bmp"
-        PFNM2(4) = My.Application.Info.DirectoryPath & "\ww5.bmp"
-        PFNM2(5) = My.Application.Info.DirectoryPath & "\ww6.bmp"
+        PFNM2(0) = My.Application.Info.DirectoryPath & "/ww1.bmp"
+        PFNM2(1) = My.Application.Info.DirectoryPath & "/ww2.bmp"
+        PFNM2(2) = My.Application.Info.DirectoryPath & "/ww3.bmp"
+        PFNM2(3) = My.Application.Info.DirectoryPath & "/ww4.bmp"
+        PFNM2(4) = My.Application.Info.DirectoryPath & "/ww5.bmp"
+        PFNM2(5) = My.Application.Info.DirectoryPath & "/ww6.bmp"
         PFNM2(6) = ""
         PFNM2(7) = ""
         PFNM2(8) = ""
@@ -1162,7 +1178,7 @@ DataReadERR:
         DrmSizeXH = GAM_H
         DrmRatXW = GAM_W
         DrmRatXH = GAM_H
-        CheckGamFnm = My.Application.Info.DirectoryPath & "\ww1.bmp"
+        CheckGamFnm = My.Application.Info.DirectoryPath & "/ww1.bmp"
 
         DrmXX1 = 0
         DrmYY1 = 0
@@ -1276,5 +1292,108 @@ DataReadERR:
 
     End Sub
 
+    ''' <summary>
+    ''' One draw: SDX among the kinds with tickets left, by the chances KAK4, counted and saved with
+    ''' DataSet; then the flash StpFrsh, the reach type StpReachsyu (0 for none) and the other
+    ''' pictures of a reach, SDX2 and SDX3.
+    ''' </summary>
+    Public Sub 確率ADJ()
+        Dim i As Integer
+        Dim Tot As Single
+        Dim Rv As Single
+        Dim Per As Integer
+        Dim Wt() As Short
+
+        Randomize()
+        ' 残りのある種類だけで抽選（確率がすべて0なら均等）
+        Tot = 0
+        For i = 0 To Kind - 1
+            If KAK1(i) > KAK2(i) Then Tot = Tot + KAK4(i)
+        Next
+        Rv = Rnd() * Tot
+        For i = 0 To Kind - 1
+            If KAK1(i) > KAK2(i) And (KAK4(i) > 0 Or Tot <= 0) Then
+                SDX = i
+                If Rv < KAK4(i) Then Exit For
+                Rv = Rv - KAK4(i)
+            End If
+        Next
+
+        KAK2(SDX) = KAK2(SDX) + 1
+        CL_KEISAN()
+        DataSet()
+
+        StpFrsh = Kcnt3(SDX)
+
+        ' リーチ
+        StpReachsyu = 0
+        If Kcnt4(SDX) Then
+            Per = RchUpPtr
+            Wt = TrRchPER
+        Else
+            Per = RchSyu
+            Wt = RchPER
+        End If
+        If Kind >= 2 And Rnd() * 100 < Per Then
+            Tot = 0
+            For i = 0 To 4
+                If i < 4 Or Kind >= 3 Then Tot = Tot + Wt(i)
+            Next
+            Rv = Rnd() * Tot
+            For i = 0 To 4
+                If (i < 4 Or Kind >= 3) And Wt(i) > 0 Then
+                    StpReachsyu = i + 1
+                    If Rv < Wt(i) Then Exit For
+                    Rv = Rv - Wt(i)
+                End If
+            Next
+        End If
+        If Kind >= 2 Then
+            SDX2 = (SDX + 1 + Int(Rnd() * (Kind - 1))) Mod Kind
+        End If
+        If Kind >= 3 Then
+            Do
+                SDX3 = Int(Rnd() * Kind)
+            Loop While SDX3 = SDX Or SDX3 = SDX2
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' Adds the draw just made to the log LogFlName as one RTDATA record.
+    ''' </summary>
+    Public Sub LogWrite()
+        Dim RT As RTDATA
+        Dim fn As Integer = FreeFile()
+        On Error GoTo LogWriteERR
+        FileOpen(fn, LogFlName, OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Default, Len(RT))
+        Dim No As Long = LOF(fn) \ Len(RT) + 1
+        RT.DRX1 = FNSX(No)
+        RT.DR1 = FItm(SDX + 1)
+        RT.DR2 = FItm(StpReachsyu)
+        RT.DR3 = Format(Now, "yy/MM/dd")
+        RT.DR4 = Format(Now, "HH:mm:ss")
+        RT.DR5 = Kcnt1(SDX)
+        FilePut(fn, RT, No)
+        FileClose(fn)
+        Exit Sub
+LogWriteERR:
+        MsgBox("ログの書き込みに失敗しました！" + vbCrLf + Err.Description, MsgBoxStyle.Critical, "エラー")
+        FileClose(fn)
+    End Sub
+
+    ''' <summary>
+    ''' Empties the log.
+    ''' </summary>
+    Public Sub LogClr()
+        Dim fn As Integer = FreeFile()
+        On Error GoTo LogClrERR
+        FileOpen(fn, LogFlName, OpenMode.Output)
+        FileClose(fn)
+        Exit Sub
+LogClrERR:
+        MsgBox("ログの消去に失敗しました！" + vbCrLf + Err.Description, MsgBoxStyle.Critical, "エラー")
+        FileClose(fn)
+    End Sub
 
 End Module
