@@ -199,7 +199,7 @@ Public Class KZ_M5
         PXC1.Dispose()
         PIC2.Dispose()
 
-        Me.Dispose()
+        Me.BeginInvoke(New MethodInvoker(AddressOf Dispose))
     End Sub
 
     ''' <summary>

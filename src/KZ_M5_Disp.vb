@@ -181,7 +181,7 @@ Public Class KZ_M5_Disp
         Me.PIC1.Dispose()
         Me.PXC1.Dispose()
         Me.PIC2.Dispose()
-        Me.Dispose()
+        Me.BeginInvoke(New MethodInvoker(AddressOf Dispose))
     End Sub
     Private Sub GamenSet_BOX()
         ' Any failure here, such as a missing drmwork.bmp or drmwork2.bmp, jumps to L0, which

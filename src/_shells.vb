@@ -23,10 +23,6 @@ Public Class kza_snd
     Inherits System.Windows.Forms.Form
 End Class
 
-Public Class kkk_gamset2
-    Inherits System.Windows.Forms.Form
-End Class
-
 Public Class kzd301_gam
     Inherits System.Windows.Forms.Form
 End Class
