@@ -199,7 +199,11 @@ Public Class KZ_M5
         PXC1.Dispose()
         PIC2.Dispose()
 
-        Me.BeginInvoke(New MethodInvoker(AddressOf Dispose))
+        ' Disposed once ShowDialog has returned: Mono raises FormClosed at once for a form closed in
+        ' Load or Shown, before ShowDialog's loop has used the form.
+        Dim TmDsp As New Timer With {.Interval = 100}
+        AddHandler TmDsp.Tick, Sub() If Not Me.Modal Then TmDsp.Dispose() : Me.Dispose()
+        TmDsp.Start()
     End Sub
 
     ''' <summary>
@@ -312,12 +316,13 @@ Public Class KZ_M5
                 GAM_H3 = FormSizeY
             End If
 
-            ' No draws are left. The form is closed, but the rest of Load still runs.
+            ' No draws are left. The form is closed and the rest of Load is skipped: Mono runs
+            ' FormClosed at once, which disposes the strips.
             If Zansuu <= 0 Then
                 Cho = MsgBox("残り本数がありません。" & vbCrLf _
                  & "データをクリアしてください！" & vbCrLf _
                  & "ソフトを終了します。", vbInformation, "終了")
-                Me.Close()
+                Me.Close() : Exit Sub
             End If
 
             Randomize()

@@ -181,7 +181,11 @@ Public Class KZ_M5_Disp
         Me.PIC1.Dispose()
         Me.PXC1.Dispose()
         Me.PIC2.Dispose()
-        Me.BeginInvoke(New MethodInvoker(AddressOf Dispose))
+        ' Disposed once ShowDialog has returned: Mono raises FormClosed at once for a form closed in
+        ' Load or Shown, before ShowDialog's loop has used the form.
+        Dim TmDsp As New Timer With {.Interval = 100}
+        AddHandler TmDsp.Tick, Sub() If Not Me.Modal Then TmDsp.Dispose() : Me.Dispose()
+        TmDsp.Start()
     End Sub
     Private Sub GamenSet_BOX()
         ' Any failure here, such as a missing drmwork.bmp or drmwork2.bmp, jumps to L0, which

@@ -43,17 +43,18 @@ Public Module Ui
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If Not f.Visible Then Continue For
             If f.GetType().Name.Contains("MessageBox") Then
-                Seen.Add(f.Text & ":" & String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+                ' Mono's message box keeps its text in a field of its own.
+                Dim txt = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                Seen.Add(f.Text & ":" & If(txt Is Nothing, "", txt.GetValue(f)))
                 Dim res As MsgBoxResult = Answer
                 ' An OK-only box has no Yes or No button.
                 If Not f.Controls.Cast(Of Control).Any(Function(c) c.Text = "Yes" Or c.Text = "No") Then res = MsgBoxResult.Ok
                 f.DialogResult = CType(res, DialogResult)
             ElseIf OnForm IsNot Nothing AndAlso Not Acted.Contains(f) Then
-                ' Acted on later, so that a dialog it opens does not hold up this timer.
                 Acted.Add(f)
                 Seen.Add(f.Name)
                 Dim act = OnForm
-                f.BeginInvoke(Sub() act(f))
+                Later(Sub() act(f))
             End If
         Next
     End Sub
@@ -67,6 +68,9 @@ Public Module Ui
             File.Delete(Path.Combine(AppDir, "KANKYOU.REC"))
             OnForm = AddressOf PressCreate
             Run(Sub()
+                    kzmain.Kind = 6
+                    kzmain.DataInit()
+                    kzmain.CL_KEISAN_SOK()
                     kzmain.KanriInit()
                     kzmain.DataInit()
                     kzmain.CL_KEISAN_SOK()
@@ -88,6 +92,16 @@ Public Module Ui
             End Sub)
     End Sub
 
+    ' Runs a step from the message loop a moment later, so that a dialog it opens holds up nothing.
+    Private Sub Later(stepNow As Action)
+        Dim tm As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler tm.Tick, Sub()
+                                tm.Dispose()
+                                stepNow()
+                            End Sub
+        tm.Start()
+    End Sub
+
     ' Presses 作成 on the drum dialog of the first start.
     Private Sub PressCreate(f As Form)
         If TypeOf f Is kkk_gamset2 Then CType(f, kkk_gamset2).CmdUpd.PerformClick()
@@ -96,10 +110,11 @@ Public Module Ui
     ''' <summary>Shows a dialog as the menu does; act runs on it once it is up, then it is closed.</summary>
     Public Sub Dialog(f As Form, act As Action)
         Run(Sub()
-                AddHandler f.Shown, Sub()
-                                        act()
-                                        If Not f.IsDisposed Then f.Close()
-                                    End Sub
+                ' Acted on and closed from the dialog's own loop, as a user would.
+                AddHandler f.Shown, Sub() Later(Sub()
+                                                    act()
+                                                    If Not f.IsDisposed AndAlso f.Visible Then f.Close()
+                                                End Sub)
                 f.ShowDialog()
             End Sub)
     End Sub

@@ -1,0 +1,180 @@
+Imports System.Reflection
+
+''' <summary>プレイ and what it rests on: the draw, the reel, the log, 当選状況 and 新規ゲーム.</summary>
+Public Class PlayTests
+
+    Private Shared Function Drawn() As Long
+        Dim n As Long
+        For i = 0 To kzmain.Kind - 1
+            n += kzmain.KAK2(i)
+        Next
+        Return n
+    End Function
+
+    Private Shared Sub Key(f As Form, k As Keys)
+        f.GetType().GetMethod("KZ_M5_KeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f, New KeyEventArgs(k)})
+    End Sub
+
+    <Fact>
+    Public Sub EnterSpinsTheDrumAndStopsOnADrawnKind()
+        Ui.Fresh()
+        kzmain.StpTime = 1 : kzmain.RehTime = 1 : kzmain.FrhTime = 1 : kzmain.LogUse = True
+        Ui.Run(AddressOf kzmain.KanriSet)
+        Dim f As New KZ_M5
+        Dim result As String = ""
+        Ui.Dialog(f, Sub()
+                         Key(f, Keys.Enter)
+                         result = f.LB1.Text
+                     End Sub)
+        Ui.Run(AddressOf kzmain.DataRead)
+        Assert.Equal(1, Drawn())
+        Assert.Equal(29, kzmain.Zansuu)
+        Assert.Equal(kzmain.Kcnt1(kzmain.SDX), result)
+        Assert.Equal(1, kzmain.KAK2(kzmain.SDX))
+        Assert.Equal(1L, New FileInfo(Path.Combine(AppDir, "kuziralog.dat")).Length \ 57)
+    End Sub
+
+    <Fact>
+    Public Sub PlayWithNoTicketLeftSaysSo()
+        Ui.Fresh()
+        For i = 0 To 5
+            kzmain.KAK2(i) = kzmain.KAK1(i)
+        Next
+        kzmain.CL_KEISAN()
+        Ui.Run(AddressOf kzmain.DataSet)
+        Ui.Run(Sub() Call New KZ_M5().ShowDialog())
+        Assert.Contains(Ui.Seen, Function(s) s.StartsWith("終了:残り本数がありません"))
+    End Sub
+
+    <Fact>
+    Public Sub DrumDialogBuildsBothReelFiles()
+        Ui.Fresh()
+        File.Delete(Path.Combine(AppDir, "drmwork.bmp"))
+        kzmain.Gamupd5 = False
+        kzmain.DrmSizeXW = 40 : kzmain.DrmSizeXH = 30
+        Ui.Run(AddressOf kzmain.KanriSet)
+        Dim f As New kkk_gamset2
+        Ui.Dialog(f, Sub() f.CmdUpd.PerformClick())
+        Using b1 As New Bitmap(Path.Combine(AppDir, "drmwork.bmp")), b2 As New Bitmap(Path.Combine(AppDir, "drmwork2.bmp"))
+            Assert.Equal(New Size(40, 30 * 8), b1.Size)
+            Assert.Equal(New Size(40 * 8, 30), b2.Size)
+        End Using
+        Assert.True(kzmain.Gamupd5)
+        Assert.False(kzmain.画面変更)
+    End Sub
+
+    <Fact>
+    Public Sub ResultTableShowsEachKindAndTheTotals()
+        Ui.Fresh()
+        kzmain.KAK2(5) = 3
+        kzmain.CL_KEISAN()
+        Ui.Run(AddressOf kzmain.DataSet)
+        Dim f As New Ata_hyo
+        Dim rows As New List(Of String)
+        Dim left As String = ""
+        Ui.Dialog(f, Sub()
+                         For Each r As DataGridViewRow In f.DGV1.Rows
+                             rows.Add(String.Join(",", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value)))
+                         Next
+                         left = f.LB2.Text
+                     End Sub)
+        Assert.Equal(6, rows.Count)
+        Assert.Equal("はずれ,10,3,7", rows(5))
+        Assert.Equal("１等,1,0,1", rows(0))
+        Assert.Equal("27", left)
+    End Sub
+
+    <Theory>
+    <InlineData(MsgBoxResult.Yes, 0)>
+    <InlineData(MsgBoxResult.No, 2)>
+    Public Sub NewGameBringsTheCountsBackAfterYes(answer As MsgBoxResult, expected As Long)
+        Ui.Fresh()
+        kzmain.KAK2(1) = 2
+        kzmain.CL_KEISAN()
+        Ui.Run(AddressOf kzmain.DataSet)
+        Dim f As New kz_sok
+        Ui.Answer = answer
+        Ui.Dialog(f, Sub() f.CmdUpd.PerformClick())
+        Ui.Run(AddressOf kzmain.DataRead)
+        Assert.Equal(expected, kzmain.KAK2(1))
+        Assert.Equal(30 - expected, kzmain.Zansuu)
+    End Sub
+
+    <Fact>
+    Public Sub AnExhaustedKindIsNeverDrawnAndCountsStayConsistent()
+        Ui.Fresh()
+        kzmain.KAK2(5) = 10
+        kzmain.CL_KEISAN()
+        For n = 1 To 15
+            kzmain.確率ADJ()
+            Assert.NotEqual(5, kzmain.SDX)
+            Assert.Equal(kzmain.Honsuu - 10 - n, kzmain.Zansuu)
+            Assert.Equal(10 + n, Drawn())
+            Assert.Equal(CSng(kzmain.KAK1(0) - kzmain.KAK2(0)) / kzmain.Zansuu, kzmain.KAK3(0), 5)
+        Next
+        Ui.Run(AddressOf kzmain.DataRead)
+        Assert.Equal(25, Drawn())
+    End Sub
+
+    <Fact>
+    Public Sub ReachPicturesDifferFromTheResultAndEachOther()
+        Ui.Fresh()
+        kzmain.RchUpPtr = 100 : kzmain.RchSyu = 100
+        Dim reaches As New HashSet(Of Integer)
+        For n = 1 To 25
+            kzmain.確率ADJ()
+            reaches.Add(kzmain.StpReachsyu)
+            Assert.InRange(kzmain.StpReachsyu, 1, 5)
+            Assert.NotEqual(kzmain.SDX, kzmain.SDX2)
+            Assert.NotEqual(kzmain.SDX, kzmain.SDX3)
+            Assert.NotEqual(kzmain.SDX2, kzmain.SDX3)
+            Assert.Equal(kzmain.Kcnt3(kzmain.SDX), kzmain.StpFrsh)
+        Next
+        Assert.True(reaches.Count > 1)
+    End Sub
+
+    <Fact>
+    Public Sub OneKindGivesNoReach()
+        Ui.Fresh()
+        kzmain.Kind = 1
+        kzmain.RchUpPtr = 100 : kzmain.RchSyu = 100
+        kzmain.CL_KEISAN_SOK()
+        kzmain.確率ADJ()
+        Assert.Equal(0, kzmain.SDX)
+        Assert.Equal(0, kzmain.StpReachsyu)
+    End Sub
+
+    <Fact>
+    Public Sub FixedChancesAreFollowed()
+        Ui.Fresh()
+        kzmain.Kakhen1 = 1
+        For i = 0 To 5
+            kzmain.KAK4(i) = 0
+        Next
+        kzmain.KAK4(2) = 1
+        For n = 1 To 5
+            kzmain.確率ADJ()
+            Assert.Equal(2, kzmain.SDX)
+        Next
+        ' Its tickets gone, the others come up although their chance is 0.
+        kzmain.確率ADJ()
+        Assert.NotEqual(2, kzmain.SDX)
+    End Sub
+
+    <Fact>
+    Public Sub LogRecordsHoldTheDraw()
+        Ui.Fresh()
+        kzmain.確率ADJ()
+        kzmain.LogWrite()
+        kzmain.確率ADJ()
+        kzmain.LogWrite()
+        Dim f As New k_tr1
+        Dim cells As New List(Of String)
+        Ui.Dialog(f, Sub() cells.AddRange(f.DGV1.Rows(1).Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.Value))))
+        Assert.Equal("2", cells(0))
+        Assert.Equal(kzmain.FItm(kzmain.SDX + 1), cells(1))
+        Assert.Equal(kzmain.FItm(kzmain.StpReachsyu), cells(2))
+        Assert.Equal(Format(Now, "yy/MM/dd"), cells(3))
+        Assert.Equal(kzmain.Kcnt1(kzmain.SDX), cells(5))
+    End Sub
+End Class
