@@ -93,7 +93,7 @@ Public Module Ui
     End Sub
 
     ' Runs a step from the message loop a moment later, so that a dialog it opens holds up nothing.
-    Private Sub Later(stepNow As Action)
+    Public Sub Later(stepNow As Action)
         Dim tm As New System.Windows.Forms.Timer With {.Interval = 100}
         AddHandler tm.Tick, Sub()
                                 tm.Dispose()
