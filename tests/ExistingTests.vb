@@ -27,7 +27,7 @@ Public Class ExistingTests
         saved(1 + 20) = """別の賞"""
         File.WriteAllLines(enk, saved)
         kzmain.EnvFlnameR = enk
-        Ui.OnForm = Sub(d) If TypeOf d Is kkk_gamset2 Then CType(d, kkk_gamset2).CmdUpd.PerformClick()
+        Ui.OnForm = AddressOf Ui.PressCreate
         Dim g As New k_f1
         Ui.Run(Sub() g.GetType().GetMethod("KanSetRead", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, Nothing))
         Assert.Equal("""別の賞""", Lines("KANKYOU.REC")(20))
@@ -96,7 +96,7 @@ Public Class ExistingTests
     Public Sub DrumSizeDialogRebuildsTheReelAtTheNewSize()
         Ui.Fresh()
         Dim f As New k_tr4
-        Ui.OnForm = Sub(d) If TypeOf d Is kkk_gamset2 Then CType(d, kkk_gamset2).CmdUpd.PerformClick()
+        Ui.OnForm = AddressOf Ui.PressCreate
         Ui.Dialog(f, Sub()
                          kzmain.DrmSizeXW = 300
                          kzmain.DrmSizeXH = 200

@@ -25,7 +25,7 @@ Public Class StartTests
         Ui.Fresh()
         File.Delete(Path.Combine(AppDir, "KANKYOU.REC"))
         File.Delete(Path.Combine(AppDir, "drmwork.bmp"))
-        Ui.OnForm = Sub(d) If TypeOf d Is kkk_gamset2 Then CType(d, kkk_gamset2).CmdUpd.PerformClick()
+        Ui.OnForm = AddressOf Ui.PressCreate
         Dim f As New kmenu
         Ui.Run(Sub()
                    f.Show()

@@ -104,7 +104,7 @@ Public Class ToolsTests
         Ui.Run(AddressOf kzmain.KanriRead)
         Assert.True(kzmain.初回登録)
         ' The next start sets up the defaults and counts again.
-        Ui.OnForm = Sub(d) If TypeOf d Is kkk_gamset2 Then CType(d, kkk_gamset2).CmdUpd.PerformClick()
+        Ui.OnForm = AddressOf Ui.PressCreate
         Dim again As New kmenu
         Ui.Run(Sub()
                    again.Show()

@@ -3,8 +3,8 @@ Imports System.Threading
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' Runs a test's steps the way the program runs them: on one UI thread, with every message box
-''' answered by a timer. Each test starts from the settings and counts a first start wrote.
+''' Runs a test's steps the way the program runs them: on a UI thread of their own, with every
+''' message box answered by a timer. Each test starts from the settings and counts a first start wrote.
 ''' </summary>
 Public Module Ui
     ' The program's folder, where it keeps its files.
@@ -103,7 +103,7 @@ Public Module Ui
     End Sub
 
     ' Presses 作成 on the drum dialog of the first start.
-    Private Sub PressCreate(f As Form)
+    Public Sub PressCreate(f As Form)
         If TypeOf f Is kkk_gamset2 Then CType(f, kkk_gamset2).CmdUpd.PerformClick()
     End Sub
 
