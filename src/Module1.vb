@@ -91,6 +91,8 @@ CkError:
         On Error GoTo CkError
         ' Only indexes 0 to 4 are played; higher ones return silently.
         If NM >= 5 Then Exit Sub
+        ' Loaded here first, so that a missing file comes to CkError (Mono loads it on another thread).
+        If SndUse = True Then Call New System.Media.SoundPlayer(SNDX(NM)).Load()
         If SndUse = True Then My.Computer.Audio.Play(SNDX(NM), AudioPlayMode.Background)
         Exit Sub
 CkError:

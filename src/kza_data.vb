@@ -25,6 +25,10 @@ Public Class kza_data
         If Kind <> NUM1.Value Then
             Kind = NUM1.Value
             Gamupd5 = False
+            ' The totals and shares follow the kinds that are left.
+            Call DataRead()
+            Call CL_KEISAN()
+            Call DataSet()
         End If
         For i = 0 To 15
             With DGV1.Rows(i)

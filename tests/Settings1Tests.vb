@@ -6,15 +6,22 @@ Public Class Settings1Tests
         Ui.Fresh()
         Dim f As New kza_data
         Ui.Dialog(f, Sub()
-                         f.NUM1.Value = 7
+                         f.NUM1.Value = 3
                          f.DGV1.Rows(0).Cells(1).Value = "特等"
                          f.DGV1.Rows(6).Cells(1).Value = "７等"
                          f.DGV1.Rows(6).Cells(2).Value = "当たり"
                          f.DGV1.Rows(6).Cells(3).Value = True
                          f.CmdUpd.PerformClick()
                      End Sub)
-        Ui.Run(AddressOf kzmain.KanriRead)
-        Assert.Equal(7, kzmain.Kind)
+        Ui.Run(Sub()
+                   kzmain.KanriRead()
+                   kzmain.DataRead()
+               End Sub)
+        Assert.Equal(3, kzmain.Kind)
+        ' The totals are those of the kinds that are left.
+        Assert.Equal(kzmain.KAK1(0) + kzmain.KAK1(1) + kzmain.KAK1(2), kzmain.Honsuu)
+        Assert.Equal(kzmain.Honsuu, kzmain.Zansuu)
+        Assert.Equal(1.0, kzmain.KAK3(0) + kzmain.KAK3(1) + kzmain.KAK3(2), 5)
         Assert.Equal("特等", kzmain.Kcnt1(0))
         Assert.Equal(1, kzmain.Kcnt2(6))
         Assert.True(kzmain.Kcnt3(6))
@@ -114,12 +121,19 @@ Public Class Settings1Tests
         Dim shown As String = ""
         Ui.Dialog(f, Sub()
                          shown = f.DGV1.Rows(1).Cells(1).Value
+                         ' 試聴 on a shipped sound plays it; on a missing file SndGO shows the error.
+                         Dim tryButton = GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                         tryButton.Invoke(f.DGV1, {New DataGridViewCellEventArgs(3, 1)})
+                         f.DGV1.Rows(3).Cells(1).Value = "/tmp/nothere.wav"
+                         tryButton.Invoke(f.DGV1, {New DataGridViewCellEventArgs(3, 3)})
                          f.CHK1.Checked = False
                          f.DGV1.Rows(3).Cells(1).Value = "/tmp/other.wav"
                          f.CmdUpd.PerformClick()
                      End Sub)
         Ui.Run(AddressOf kzmain.KanriRead)
         Assert.EndsWith("bighit1.wav", shown)
+        Assert.Single(Ui.Seen, Function(s) s.Contains(" : "))
+        Assert.Contains(Ui.Seen, Function(s) s.Contains("/tmp/nothere.wav : "))
         Assert.False(kzmain.SndUse)
         Assert.Equal("/tmp/other.wav", kzmain.SNDX(3))
     End Sub
