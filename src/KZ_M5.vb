@@ -425,6 +425,8 @@ Public Class KZ_M5
         ' End, ending the whole application at once.
         On Error GoTo ERR00
 
+        ' Manual, so that Mono keeps the place set here instead of centring the form after Load.
+        Me.StartPosition = FormStartPosition.Manual
         If FormSizeA Then
             Me.Top = 0
             Me.Left = 0
@@ -2922,6 +2924,16 @@ ENDS:
         Gr = Me.CreateGraphics()
         Gr.DrawRectangle(p, x1, y1, w1, h1)
         p.Dispose()
+    End Sub
+    ''' <summary>
+    ''' Mono paints the form after WakuPaintStart has drawn on it, so the still frame is drawn with
+    ''' each paint as well; not while WakuTmr flashes it.
+    ''' </summary>
+    Private Sub KZ_M5_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
+        If WakuUse < 1 Or WakuTmr.Enabled Then Exit Sub
+        Using p As New System.Drawing.Pen(System.Drawing.ColorTranslator.FromWin32(WakuColBase), WakuW)
+            e.Graphics.DrawRectangle(p, x1, y1, w1, h1)
+        End Using
     End Sub
 
 

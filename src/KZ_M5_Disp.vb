@@ -191,6 +191,8 @@ Public Class KZ_M5_Disp
         ' Any failure here, such as a missing drmwork.bmp or drmwork2.bmp, jumps to L0, which
         ' shows a message and ends the whole application with End.
         On Error GoTo L0
+        ' Manual, so that Mono keeps the place set here instead of centring the form after Load.
+        Me.StartPosition = FormStartPosition.Manual
         If FormSizeA = True Then
             Me.Top = 0
             Me.Left = 0
@@ -2445,6 +2447,16 @@ L0:
         MyGrf = Me.CreateGraphics()
         MyGrf.DrawRectangle(MyPen, x1, y1, w1, h1)
         MyPen.Dispose()
+    End Sub
+    ''' <summary>
+    ''' Mono paints the form after WakuPaintStart has drawn on it, so the still frame is drawn with
+    ''' each paint as well; not while WakuTmr flashes it.
+    ''' </summary>
+    Private Sub KZ_M5_Disp_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
+        If WakuUse < 1 Or WakuTmr.Enabled Then Exit Sub
+        Using p As New System.Drawing.Pen(System.Drawing.ColorTranslator.FromWin32(WakuColBase), WakuW)
+            e.Graphics.DrawRectangle(p, x1, y1, w1, h1)
+        End Using
     End Sub
 
     ''' <summary>

@@ -90,6 +90,12 @@ Public Class ExistingTests
         Assert.Equal(10, kzmain.FormPlaceX)
         Assert.Equal(20, kzmain.FormPlaceY)
         Assert.Equal("TEST SCREEN", kzmain.SlotFormName)
+        ' Both drum windows open there.
+        For Each drum As Form In {New KZ_M5, New KZ_M5_Disp}
+            Dim shown As Rectangle
+            Ui.Dialog(drum, Sub() shown = drum.Bounds)
+            Assert.Equal(New Rectangle(10, 20, 800, 600), shown)
+        Next
     End Sub
 
     <Fact>

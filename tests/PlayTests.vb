@@ -34,6 +34,40 @@ Public Class PlayTests
         Assert.Equal(1L, New FileInfo(Path.Combine(AppDir, "kuziralog.dat")).Length \ 57)
     End Sub
 
+    ' The colour on screen at a point of a shown form, once the form has painted itself again.
+    Private Shared Function ColourAt(f As Form, p As Point) As Integer
+        f.Refresh()
+        Using b As New Bitmap(1, 1), g = Graphics.FromImage(b)
+            g.CopyFromScreen(f.PointToScreen(p), Point.Empty, New Size(1, 1))
+            Return b.GetPixel(0, 0).ToArgb()
+        End Using
+    End Function
+
+    <Theory>
+    <InlineData(0)>
+    <InlineData(2)>
+    Public Sub StillFrameStaysAroundTheDrum(wakuUse As Integer)
+        Ui.Fresh()
+        kzmain.StpTime = 1 : kzmain.RehTime = 1 : kzmain.FrhTime = 1
+        kzmain.DrmSizeCH = True : kzmain.DrmItchX = 100 : kzmain.DrmItchY = 100
+        kzmain.WakuUse = wakuUse : kzmain.WakuW = 8 : kzmain.WakuColBase = &HFF0000
+        Ui.Run(AddressOf kzmain.KanriSet)
+        ' Just left of the drum, on the outer half of the frame.
+        Dim onFrame As New Point(97, 150)
+        Dim f As New KZ_M5
+        Dim before, after, display As Integer
+        Ui.Dialog(f, Sub()
+                         before = ColourAt(f, onFrame)
+                         Key(f, Keys.Enter)
+                         after = ColourAt(f, onFrame)
+                     End Sub)
+        Dim g As New KZ_M5_Disp
+        Ui.Dialog(g, Sub() display = ColourAt(g, onFrame))
+        For Each c In {before, after, display}
+            Assert.Equal(wakuUse > 0, c = Color.Blue.ToArgb())
+        Next
+    End Sub
+
     <Fact>
     Public Sub PlayWithNoTicketLeftSaysSo()
         Ui.Fresh()
