@@ -144,8 +144,8 @@ Public Class KZ_M5
             Exit Sub
         End If
         If PicBack.Visible = False Then Exit Sub
-        ' Control.MousePosition is in screen pixels, not client pixels.
-        Dim P1 As System.Drawing.Point = Control.MousePosition
+        ' Control.MousePosition is in screen pixels; DrmFF splits the client area.
+        Dim P1 As System.Drawing.Point = Me.PointToClient(Control.MousePosition)
 
         Dim PosX As Single = P1.X
         Dim PosY As Single = P1.Y
@@ -185,6 +185,8 @@ Public Class KZ_M5
     ''' </summary>
     Private Sub KZ_M5_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Call SndSTP()
+        ' Ends a spin that is still running when the window is closed from its title bar.
+        FcEnd = True
         FlgTstBK = False
         FlgTst51 = False
         FlgTst52 = False
@@ -336,7 +338,7 @@ Public Class KZ_M5
             TMR_BK3.Interval = DINT9 * 10
 
             Randomize()
-            NMX = Int(Kind * Rnd())
+            If DispStartNo = 99 Then NMX = Int(Kind * Rnd())
 
             DRMACT = False
             TEST_RUN = False
@@ -538,7 +540,7 @@ Public Class KZ_M5
         PIC1.Left = 0
         PIC1.Top = NTop
         PXC1.Top = 0
-        PXC1.Left = -NTop2
+        PXC1.Left = NTop2
 
         If RollSpeedCheck Then NMX = 0
         If FlgTstBK Or FlgTst51 Or FlgTst52 Or FlgTst71 Or FlgTst72 Then
@@ -722,6 +724,7 @@ ERR00:
             LB1.Text = Kcnt1(SDX)
             If ATAGAMuse Then
                 PicBack.BackgroundImageLayout = Windows.Forms.ImageLayout.Stretch
+                If PicBack.BackgroundImage IsNot Nothing Then PicBack.BackgroundImage.Dispose()
                 PicBack.BackgroundImage = System.Drawing.Bitmap.FromFile(PFNM(SDX))
                 LB1.Visible = False
             Else
@@ -764,9 +767,9 @@ ERR00:
                     Application.DoEvents()
                 Loop
             End If
+            If FcEnd Then Exit Sub
             Call Waku_STP()
             Call DRM_Stop()
-            If FcEnd Then Exit Sub
         End If
     End Sub
     ''' <summary>
@@ -927,6 +930,7 @@ ERR00:
             NTANI = PicRchSet3(TSdx2, TSdx, TSdx3)
         End If
         PreNMX = TSdx
+        NMX = TSdx2
 
         Do
             If FcEnd Then Exit Sub
@@ -970,6 +974,8 @@ ERR00:
                         If Not TSdx = SDX Then
                             If TSdx3 = SDX Then RCHOK = ReachPt5(True, False)
                             If TSdx2 = SDX Then RCHOK = ReachPt5(False, True)
+                        Else
+                            RCHOK = True
                         End If
                         PIC1.Top = -Vdat(SDX)
                         NTop = -Vdat(SDX)
@@ -1056,6 +1062,7 @@ ERR00:
         GR.DrawImage(IMG2, 1 + GAM_W2, 1, GAM_W2, GAM_H2)
         IMG2.Dispose()
         GR.Dispose()
+        If PIC2.Image IsNot Nothing Then PIC2.Image.Dispose()
         PIC2.Image = BM
 
         Return 0
@@ -1094,6 +1101,7 @@ ERR00:
         IMG3.Dispose()
         GR.Dispose()
 
+        If PIC2.Image IsNot Nothing Then PIC2.Image.Dispose()
         PIC2.Image = BM
         Return 0
 
@@ -1497,7 +1505,7 @@ ENDS1:
                     End If
                 Case 11
                     If Mleft > -MaxS3 Then
-                        Madd = 2
+                        Madd = 1
                         DrmActLevel2 = 12
                     End If
                 Case 12
@@ -1734,7 +1742,7 @@ ENDS:
             Do
                 If WT > 0 Then TCW = TMwaitMM(WT)
                 NTop -= NTopAdd
-                If NTop < -Vdat2(1) Then Exit Do
+                If NTop < -Vdat(1) Then Exit Do
                 PIC1.Top = NTop
                 Application.DoEvents()
             Loop
@@ -1940,7 +1948,7 @@ ENDS:
         End If
         If PicBack.Visible = False Then Exit Sub
 
-        Dim P1 As System.Drawing.Point = Control.MousePosition
+        Dim P1 As System.Drawing.Point = Me.PointToClient(Control.MousePosition)
 
         Dim PosX As Single = P1.X
         Dim PosY As Single = P1.Y
@@ -2121,6 +2129,7 @@ ENDS:
         End If
 
         PreNMX = TSdx
+        NMX = TSdx2
 
         Do
             If FcEnd Then Exit Sub
@@ -2159,6 +2168,8 @@ ENDS:
                         If Not TSdx = SDX Then
                             If TSdx3 = SDX Then RCHOK = H_ReachPt5(True, False)
                             If TSdx2 = SDX Then RCHOK = H_ReachPt5(False, True)
+                        Else
+                            RCHOK = True
                         End If
                         PXC1.Left = -Vdat2(SDX)
                         NTop2 = -Vdat2(SDX)
@@ -2596,7 +2607,7 @@ ENDS1:
                     End If
                 Case 11
                     If Mleft > -MaxS3 Then
-                        Madd = 2
+                        Madd = 1
                         DrmActLevel2 = 12
                     End If
                 Case 12
@@ -2674,6 +2685,7 @@ ENDS:
         GR.DrawImage(IMG2, 1, 1 + GAM_H2, GAM_W2, GAM_H2)
         IMG2.Dispose()
         GR.Dispose()
+        If PIC2.Image IsNot Nothing Then PIC2.Image.Dispose()
         PIC2.Image = BM
 
         Return 0
@@ -2713,6 +2725,7 @@ ENDS:
         IMG3.Dispose()
         GR.Dispose()
 
+        If PIC2.Image IsNot Nothing Then PIC2.Image.Dispose()
         PIC2.Image = BM
         Return 0
 
@@ -2910,6 +2923,7 @@ ENDS:
         Gr = Me.CreateGraphics()
         Gr.DrawRectangle(p, x1, y1, w1, h1)
         p.Dispose()
+        Gr.Dispose()
     End Sub
     ''' <summary>
     ''' Draws the still frame in WakuColBase when WakuUse is at least 1. Pending messages are pumped
@@ -2924,6 +2938,7 @@ ENDS:
         Gr = Me.CreateGraphics()
         Gr.DrawRectangle(p, x1, y1, w1, h1)
         p.Dispose()
+        Gr.Dispose()
     End Sub
     ''' <summary>
     ''' Mono paints the form after WakuPaintStart has drawn on it, so the still frame is drawn with

@@ -178,6 +178,8 @@ Public Class KZ_M5_Disp
     ''' </summary>
     Private Sub KZ_M5_Disp_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         SndSTP()
+        ' Ends a spin that is still running when the window is closed from its title bar.
+        FcEnd = True
         Me.PIC1.Dispose()
         Me.PXC1.Dispose()
         Me.PIC2.Dispose()
@@ -303,7 +305,7 @@ Public Class KZ_M5_Disp
         Me.PIC1.Top = CInt(NTop)
 
         Me.PXC1.Top = 0
-        Me.PXC1.Left = -NTop2
+        Me.PXC1.Left = NTop2
 
         Me.PIC1.Visible = True
         Me.PXC1.Visible = True
@@ -491,6 +493,7 @@ L0:
         ' label is hidden.
         If ATAGAMuse = True Then
             PicBack.BackgroundImageLayout = ImageLayout.Stretch
+            If PicBack.BackgroundImage IsNot Nothing Then PicBack.BackgroundImage.Dispose()
             PicBack.BackgroundImage = Image.FromFile(PFNM(SDX))
             LB1.Visible = False
         Else
@@ -532,9 +535,9 @@ L0:
                 System.Windows.Forms.Application.DoEvents()
             Loop
         End If
+        If FcEnd = True Then Exit Sub
         Call Waku_STP()
         Call DRM_Stop()
-        If FcEnd = True Then Exit Sub
     End Sub
     ''' <summary>
     ''' Returns how many pixels the vertical strip must still travel to show frame N5, counting in
@@ -695,6 +698,7 @@ L0:
             vv = PicRchSet3(TSdx2, TSdx, TSdx3)
         End If
         PreNMX = TSdx
+        NMX = TSdx2
         Do
             If FcEnd = True Then Exit Sub
 
@@ -741,6 +745,8 @@ L0:
                             ' TSdx2. The flags stop ReachPt5 on whichever of these is the result.
                             If TSdx3 = SDX Then RchPtJDG = ReachPt5(True, False)  '   2=リーチの動作処理      (Reach)
                             If TSdx2 = SDX Then RchPtJDG = ReachPt5(False, True)  '   2=リーチの動作処理      (Reach)
+                        Else
+                            RchPtJDG = True
                         End If
                         Me.PIC1.Top = -Vdat(SDX)
                         NTop = -Vdat(SDX)
@@ -829,6 +835,7 @@ L0:
         gr1.DrawImage(i2, 1 + GAM_W2, 1, GAM_W2, GAM_H2)
         i2.Dispose()
         gr1.Dispose()
+        If Me.PIC2.Image IsNot Nothing Then Me.PIC2.Image.Dispose()
         Me.PIC2.Image = bm1
         PicRchSet = 0
     End Function
@@ -859,6 +866,7 @@ L0:
         gr1.DrawImage(i3, 1 + 2 * GAM_W2, 1, GAM_W2, GAM_H2)
         i3.Dispose()
         gr1.Dispose()
+        If Me.PIC2.Image IsNot Nothing Then Me.PIC2.Image.Dispose()
         Me.PIC2.Image = bm1
         PicRchSet3 = 0
     End Function
@@ -1242,7 +1250,7 @@ L0:
                     End If
                 Case 11
                     If Mleft > -IPT5 Then
-                        Madd = 2
+                        Madd = 1
                         DrmActLevel2 = 12
                     End If
                 Case 12
@@ -1499,7 +1507,7 @@ L0:
         End If
         Do
             If FcEnd = True Then Exit Do
-            If GInt5 > 0 Then
+            If GInt7 > 0 Then
                 Wt_Added = TMwaitMM(GInt7)
             End If
             If DrmForw = 2 Then
@@ -1610,6 +1618,7 @@ L0:
             vv = H_PicRchSet3(TSdx2, TSdx, TSdx3)
         End If
         PreNMX = TSdx
+        NMX = TSdx2
         Do
             If FcEnd = True Then Exit Sub
             停止2 = timeGetTime() ' 停止時刻の記録
@@ -1645,6 +1654,8 @@ L0:
                         If TSdx <> SDX Then
                             If TSdx3 = SDX Then RchPtJDG = H_ReachPt5(True, False)  '   2=リーチの動作処理      (Reach)
                             If TSdx2 = SDX Then RchPtJDG = H_ReachPt5(False, True)  '   2=リーチの動作処理      (Reach)
+                        Else
+                            RchPtJDG = True
                         End If
                         Me.PXC1.Left = -Vdat2(SDX)
                         NTop2 = -Vdat2(SDX)
@@ -2073,7 +2084,7 @@ L0:
                     End If
                 Case 11
                     If Mleft > -IPT5 Then
-                        Madd = 2
+                        Madd = 1
                         DrmActLevel2 = 12
                     End If
                 Case 12
@@ -2138,6 +2149,7 @@ L0:
         gr1.DrawImage(i2, 1, 1 + GAM_H2, GAM_W2, GAM_H2)
         i2.Dispose()
         gr1.Dispose()
+        If Me.PIC2.Image IsNot Nothing Then Me.PIC2.Image.Dispose()
         Me.PIC2.Image = bm1
         H_PicRchSet = 0
     End Function
@@ -2163,6 +2175,7 @@ L0:
         gr1.DrawImage(i3, 1, 1 + 2 * GAM_H2, GAM_W2, GAM_H2)
         i3.Dispose()
         gr1.Dispose()
+        If Me.PIC2.Image IsNot Nothing Then Me.PIC2.Image.Dispose()
         Me.PIC2.Image = bm1
         H_PicRchSet3 = 0
     End Function
@@ -2432,6 +2445,7 @@ L0:
         MyGrf = Me.CreateGraphics()
         MyGrf.DrawRectangle(MyPen, x1, y1, w1, h1)
         MyPen.Dispose()
+        MyGrf.Dispose()
     End Sub
     ''' <summary>
     ''' Draws the frame in its base colour when WakuUse is 1 or more. Because it draws on the live
@@ -2447,6 +2461,7 @@ L0:
         MyGrf = Me.CreateGraphics()
         MyGrf.DrawRectangle(MyPen, x1, y1, w1, h1)
         MyPen.Dispose()
+        MyGrf.Dispose()
     End Sub
     ''' <summary>
     ''' Mono paints the form after WakuPaintStart has drawn on it, so the still frame is drawn with

@@ -25,9 +25,9 @@ Public Class k_f1
         ' the confirmation that follows is the only way to back out.
         SaveFileDialog1.ShowDialog()
         Fname = SaveFileDialog1.FileName
-        If UCase(A_string.Right((Space(4) & EnvFlnameW.ToUpper), 4)) <> ".ENK" Then EnvFlnameW = EnvFlnameW & ".enk"
+        If UCase(A_string.Right((Space(4) & Fname.ToUpper), 4)) <> ".ENK" Then Fname = Fname & ".enk"
 
-        If UCase(EnvFlnameW) = ".ENV" Then
+        If UCase(Fname) = ".ENK" Then
             MsgBox("ファイル名がありません！")
             Exit Sub
         End If

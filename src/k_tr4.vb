@@ -46,9 +46,17 @@ Public Class k_tr4
         End With
 
         If ofd.ShowDialog() = DialogResult.OK Then
+            ' The picture is read first, so a file that is not one is refused and not kept.
+            Try
+                Using Img As Image = Image.FromFile(ofd.FileName)
+                    BackImg = New Bitmap(Img)
+                End Using
+            Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "LOAD ERR")
+                Exit Sub
+            End Try
             BackGamFnm = ofd.FileName
             Me.TXT1.Text = BackGamFnm
-            BackImg = New Bitmap(Image.FromFile(BackGamFnm))
             Call PICT_CAL1()
             BackGamUse = 2
             Me.OP3.Checked = True
@@ -67,9 +75,16 @@ Public Class k_tr4
         End With
 
         If ofd.ShowDialog() = DialogResult.OK Then
+            Try
+                Using Img As Image = Image.FromFile(ofd.FileName)
+                    DrmImg = New Bitmap(Img)
+                End Using
+            Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "LOAD ERR")
+                Exit Sub
+            End Try
             CheckGamFnm = ofd.FileName
             Me.TXT2.Text = CheckGamFnm
-            DrmImg = New Bitmap(Image.FromFile(CheckGamFnm))
             Call PICT_CAL2()
             Call Pic1_hyo()
         End If
@@ -203,7 +218,7 @@ Public Class k_tr4
         ' high.
         PIC1.Height = (PIC1.Width * GAM_H) / GAM_W
 
-        hh1 = (DrmImg.Width * GAM_H) / GAM_W
+        hh1 = (PIC1.Width * GAM_H) / GAM_W
 
         ww = PIC1.Width
         hh = PIC1.Height
@@ -720,7 +735,9 @@ Exit Sub
             BackGamUse = 1
             ' Transparent mode uses trans7.png from the application folder, reloaded each time
             ' this option is chosen.
-            BackImg = New Bitmap(Image.FromFile(My.Application.Info.DirectoryPath & "/trans7.png"))
+            Using Img As Image = Image.FromFile(My.Application.Info.DirectoryPath & "/trans7.png")
+                BackImg = New Bitmap(Img)
+            End Using
             Call Pic1_hyo()
         End If
     End Sub
@@ -760,9 +777,9 @@ Exit Sub
         Dim wb As New Bitmap(PIC1.Width, PIC1.Height)
         g = Graphics.FromImage(wb)
 
-        ' With BackGamUse 0 nothing is drawn, so the bitmap stays transparent and PIC1.BackColor
-        ' shows through.
-        If BackGamUse >= 1 Then
+        ' With BackGamUse 0, or a background that could not be read, nothing is drawn, so the
+        ' bitmap stays transparent and PIC1.BackColor shows through.
+        If BackGamUse >= 1 And BackImg IsNot Nothing Then
             ' When FormSizeA is False, the background covers only the scaled FormSizeX×FormSizeY
             ' area, which is outlined below.
             If FormSizeA Then
@@ -773,8 +790,8 @@ Exit Sub
         End If
 
         ' TXT2_TextChanged clears CheckGamFnm and DrmImg together, so an empty name means there is
-        ' no drum to draw.
-        If CheckGamFnm <> "" Then
+        ' no drum to draw. DrmImg is also unset when DL_DATA found no drum picture.
+        If CheckGamFnm <> "" And DrmImg IsNot Nothing Then
             g.DrawImage(DrmImg, xx1, yy1, ww1, hh1)
         End If
 
@@ -808,6 +825,7 @@ Exit Sub
         End If
 
         g.Dispose()
+        If PIC1.Image IsNot Nothing Then PIC1.Image.Dispose()
         PIC1.Image = wb
 
     End Sub

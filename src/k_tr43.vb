@@ -82,20 +82,20 @@ Public Class k_tr43
 
     ''' <summary>
     ''' Rebuilds the whole picture each time: background, check image at the current rectangle, then
-    ''' the optional frame on top.
+    ''' the optional frame on top. A picture that DL_DATA could not load is left out.
     ''' </summary>
     Private Sub PicPicMk()
         '配置替え(ＷＯＲＫ)&作成(写真？)###
         Dim pb1 As New Bitmap(PIC1.Width, PIC1.Height)
         Dim gr2 As Graphics = Graphics.FromImage(pb1)
-        If BackGamUse >= 1 Then
+        If BackGamUse >= 1 And BackImg IsNot Nothing Then
             If FormSizeA Then
                 gr2.DrawImage(BackImg, 0, 0, GAM_W, GAM_H)
             Else
                 gr2.DrawImage(BackImg, 0, 0, FormSizeX, FormSizeY)
             End If
         End If
-        gr2.DrawImage(DrmImg, x1, y1, w1, h1)
+        If DrmImg IsNot Nothing Then gr2.DrawImage(DrmImg, x1, y1, w1, h1)
         If WakuUse >= 1 Then
             Dim WakuPenb As New Pen(System.Drawing.ColorTranslator.FromWin32(WakuColBase))
             Dim wx, wy, ww, wh As Integer
@@ -106,7 +106,9 @@ Public Class k_tr43
             wx = x1 - WakuW : wy = y1 - WakuW : ww = w1 + 2 * WakuW + 1 : wh = h1 + 2 * WakuW + 1
             gr2.DrawRectangle(WakuPenb, wx, wy, ww, wh) : WakuPenb.Dispose()
         End If
-        gr2.Dispose() : PIC1.Image = pb1
+        gr2.Dispose()
+        If PIC1.Image IsNot Nothing Then PIC1.Image.Dispose()
+        PIC1.Image = pb1
     End Sub
 
     Private Sub PIC1_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles PIC1.MouseDown
@@ -285,6 +287,8 @@ Public Class k_tr43
 
 
     Private Sub PIC1_Paint(sender As System.Object, e As System.Windows.Forms.PaintEventArgs) Handles PIC1.Paint
+        ' Mono paints PIC1 while a message box of DL_DATA is up, before Shown has made the pens.
+        If MainPen Is Nothing Then Exit Sub
         Dim waku As Rectangle = WakuBaseRect(x1, y1, w1, h1)
         e.Graphics.DrawRectangle(MainPen, waku)
         ' The committed rectangle's outline is always drawn. The red preview appears only while

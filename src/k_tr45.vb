@@ -179,11 +179,11 @@ Public Class k_tr45
     End Sub
 
     ''' <summary>
-    ''' Handles OP3. The notice appears only while WakuUse is 0 or 1. Setting 2 stops it from
-    ''' repeating, and a stored 2 loaded by DL_DATA never shows it.
+    ''' Handles OP3. The notice appears only when OP3 is checked while WakuUse is 0 or 1. Setting 2
+    ''' stops it from repeating, and a stored 2 loaded by DL_DATA never shows it.
     ''' </summary>
     Private Sub OP2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OP3.CheckedChanged
-        If WakuUse <= 1 Then
+        If WakuUse <= 1 And OP3.Checked Then
             Dim pwr As String
             pwr = "点滅はＣＰＵのパワーを必要とします。"
             Dim int As String

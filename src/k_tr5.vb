@@ -74,6 +74,9 @@ Public Class k_tr5
         If BackGamUse = 0 Then
             myBrush = New SolidBrush(ColorTranslator.FromWin32(C7_Win1))
             e.Graphics.FillRectangle(myBrush, 0, 0, PIC1.Width, PIC1.Height)
+            myBrush.Dispose()
+            ' The fill covers the picture of Pic1_hyo, so its frame is drawn again on top.
+            If PIC1.Image IsNot Nothing Then e.Graphics.DrawImageUnscaled(PIC1.Image, 0, 0)
         End If
 
         Pn = New Pen(ColorTranslator.FromWin32(WakuColBase))
@@ -176,7 +179,6 @@ Public Class k_tr5
 
         End If
 
-        g.Dispose()
         PIC1.Image = Bmp
 
         If WakuUse >= 1 Then
@@ -193,9 +195,11 @@ Public Class k_tr5
             y1 = (yy1 - w1)
             w2 = (ww1 + (w1 * 2))
             h2 = (hh1 + (w1 * 2))
+            g.DrawRectangle(PEN1, x1, y1, w2, h2)
 
             PEN1.Dispose()
         End If
+        g.Dispose()
 
     End Sub
 
@@ -326,6 +330,7 @@ Err01:
     End Sub
 
     Private Sub S_spb_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        If BackImg IsNot Nothing Then BackImg.Dispose()
         Dispose()
 
     End Sub

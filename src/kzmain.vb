@@ -845,11 +845,15 @@ KanriREADERR:
 KanriSetERR:
 
         ' After a failed write the settings are reset to defaults, and KanriInit saves them again
-        ' through this routine.
+        ' through this routine. A write that fails again there only reports it.
+        Static Resetting As Boolean
         Uty1 = MsgBox("データが不正です！(KANRISET)" + Chr(13) + Chr(10) + Err.Description, MsgBoxStyle.Critical, "エラー")
         FileClose(j)
+        If Resetting Then Exit Sub
         Uty1 = MsgBox("環境設定データを初期設定に戻します。", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "くじらだ６")
+        Resetting = True
         KanriInit()
+        Resetting = False
 
     End Sub
     ''' <summary>
@@ -1255,8 +1259,8 @@ DataReadERR:
             KAK3(i) = 0
             KAK4(i) = 0
         Next
-        Honsuu = 79
-        Zansuu = 79
+        Honsuu = 30
+        Zansuu = 30
 
         Kakhen1 = 0
         Kakhen2 = 0

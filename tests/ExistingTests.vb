@@ -73,8 +73,14 @@ Public Class ExistingTests
     <Fact>
     Public Sub FormSizeDialogSavesSizeAndPlace()
         Ui.Fresh()
+        kzmain.WakuUse = 1 : kzmain.WakuW = 8 : kzmain.WakuColBase = &HFF0000
+        kzmain.DrmItchX = 100 : kzmain.DrmItchY = 100 : kzmain.DrmSizeXW = 400 : kzmain.DrmSizeXH = 300
+        Ui.Run(AddressOf kzmain.KanriSet)
         Dim f As New k_tr5
+        Dim frame As Integer
         Ui.Dialog(f, Sub()
+                         ' On the preview's frame, 3 of 8 pixels wide at 480 / 1280.
+                         frame = CType(f.PIC1.Image, Bitmap).GetPixel(35, 100).ToArgb()
                          f.OPD2.Checked = True
                          f.NUM4.Value = 800
                          f.NUM3.Value = 600
@@ -83,6 +89,7 @@ Public Class ExistingTests
                          f.TXT1.Text = "TEST SCREEN"
                          f.CmdUpd.PerformClick()
                      End Sub)
+        Assert.Equal(Color.Blue.ToArgb(), frame)
         Ui.Run(AddressOf kzmain.KanriRead)
         Assert.False(kzmain.FormSizeA)
         Assert.Equal(800, kzmain.FormSizeX)
@@ -117,6 +124,75 @@ Public Class ExistingTests
     End Sub
 
     <Fact>
+    Public Sub DrumSizeDialogWithoutTheDrumPictureStaysUsable()
+        Ui.Fresh()
+        Dim pic = kzmain.PFNM(0)
+        File.Move(pic, pic & ".off")
+        Dim err As Exception = Nothing
+        Try
+            Dim f As New k_tr4
+            Ui.Dialog(f, Sub()
+                             Try
+                                 f.TXT2.Text = ""
+                                 f.CmdD.PerformClick()
+                             Catch ex As Exception
+                                 err = ex
+                             End Try
+                         End Sub)
+        Finally
+            File.Move(pic & ".off", pic)
+        End Try
+        Assert.Null(err)
+        Assert.Contains(Ui.Seen, Function(s) s.StartsWith("画像ファイル不備:"))
+        Assert.DoesNotContain(Ui.Seen, Function(s) s.StartsWith("LOAD ERR:"))
+    End Sub
+
+    <Theory>
+    <InlineData("CmdS1", "TXT1")>
+    <InlineData("CmdS2", "TXT2")>
+    Public Sub DrumSizeDialogRefusesAFileThatIsNoPicture(button As String, box As String)
+        Ui.Fresh()
+        Dim bad = Path.Combine(AppDir, "kztsk.csv")
+        Dim f As New k_tr4
+        Dim err As Exception = Nothing
+        Dim name As String = ""
+        Ui.OnForm = Sub(d)
+                        If TypeOf d Is k_tr4 Then Return
+                        ' Mono's file dialog: the empty box takes the file name.
+                        d.Controls.OfType(Of ComboBox).First(Function(c) c.Text = "").Text = bad
+                        CType(d.AcceptButton, Button).PerformClick()
+                    End Sub
+        Ui.Dialog(f, Sub()
+                         Try
+                             CType(f.Controls(button), Button).PerformClick()
+                         Catch ex As Exception
+                             err = ex
+                         End Try
+                         name = f.Controls(box).Text
+                     End Sub)
+        Assert.Null(err)
+        Assert.Contains(Ui.Seen, Function(s) s.StartsWith("LOAD ERR:"))
+        Assert.NotEqual(bad, name)
+    End Sub
+
+    <Theory>
+    <InlineData(True)>
+    <InlineData(False)>
+    Public Sub DrumPlaceDialogOpensWithoutItsPictures(noCheckPicture As Boolean)
+        Ui.Fresh()
+        Dim pic = kzmain.PFNM2(0)
+        If noCheckPicture Then File.Move(pic, pic & ".off") Else kzmain.BackGamUse = 2 : kzmain.BackGamFnm = "/tmp/nothere.png"
+        Dim drawn As Boolean
+        Try
+            Dim f As New k_tr43
+            Ui.Dialog(f, Sub() drawn = f.PIC1.Image IsNot Nothing)
+        Finally
+            If noCheckPicture Then File.Move(pic & ".off", pic)
+        End Try
+        Assert.True(drawn)
+    End Sub
+
+    <Fact>
     Public Sub HelpHandsThePdfToTheInterpreter()
         Ui.Fresh()
         Dim script = Path.Combine(AppDir, "comspec_test.sh")
@@ -132,7 +208,7 @@ Public Class ExistingTests
                    m.Close()
                End Sub)
         For n = 1 To 50
-            If File.Exists(args) Then Exit For
+            If File.Exists(args) AndAlso New FileInfo(args).Length > 0 Then Exit For
             Threading.Thread.Sleep(100)
         Next
         Assert.Equal("/c|start||" & AppDir & "\kzrhlp.pdf|", File.ReadAllText(args))

@@ -68,6 +68,138 @@ Public Class PlayTests
         Next
     End Sub
 
+    Private Shared Function Field(f As Form, name As String) As FieldInfo
+        Return f.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance)
+    End Function
+
+    <Theory>
+    <InlineData(GetType(KZ_M5))>
+    <InlineData(GetType(KZ_M5_Disp))>
+    Public Sub DrumStartsOnTheSetCell(form As Type)
+        Ui.Fresh()
+        kzmain.DispStartNo = 3
+        Ui.Run(AddressOf kzmain.KanriSet)
+        Dim f = CType(Activator.CreateInstance(form), Form)
+        Dim top, left, h, w As Long
+        Ui.Dialog(f, Sub()
+                         top = f.Controls.Find("PIC1", True)(0).Top
+                         left = f.Controls.Find("PXC1", True)(0).Left
+                         h = Field(f, "GAM_H2").GetValue(f)
+                         w = Field(f, "GAM_W2").GetValue(f)
+                     End Sub)
+        Assert.Equal(-2 * h, top)
+        Assert.Equal(-2 * w, left)
+    End Sub
+
+    ' Runs a reach of the given kind from cell 0, with 1 and 2 as the other cells and 0 drawn,
+    ' and returns the cells that the passes headed for.
+    Private Shared Function Reach(form As Type, method As String, kind As Integer, rehTime As Integer, ByRef done As Boolean) As HashSet(Of Integer)
+        Ui.Fresh()
+        kzmain.RehTime = rehTime
+        Ui.Run(AddressOf kzmain.KanriSet)
+        kzmain.StpReachsyu = kind : kzmain.SDX = 0
+        Dim f = CType(Activator.CreateInstance(form), Form)
+        Dim targets As New HashSet(Of Integer)
+        Dim finished As Boolean
+        Ui.Dialog(f, Sub()
+                         Field(f, "TSdx").SetValue(f, 0)
+                         Field(f, "TSdx2").SetValue(f, 1)
+                         Field(f, "TSdx3").SetValue(f, 2)
+                         ' The last draw's cell.
+                         Field(f, "NMX").SetValue(f, 3)
+                         Field(f, "開始2").SetValue(f, CLng(Environment.TickCount And &H7FFFFFFF))
+                         ' The sideways strip runs in direction 2 or 3.
+                         Field(f, "DrmForw").SetValue(f, If(method.StartsWith("H_"), 2S, 0S))
+                         Dim tm As New Timer With {.Interval = 10}
+                         AddHandler tm.Tick, Sub() targets.Add(Field(f, "NMX").GetValue(f))
+                         tm.Start()
+                         f.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, Nothing)
+                         tm.Dispose()
+                         finished = Field(f, "ReachActDone").GetValue(f)
+                     End Sub)
+        done = finished
+        Return targets
+    End Function
+
+    <Theory>
+    <InlineData(GetType(KZ_M5), "ReachACT")>
+    <InlineData(GetType(KZ_M5), "H_ReachACT")>
+    <InlineData(GetType(KZ_M5_Disp), "ReachACT")>
+    <InlineData(GetType(KZ_M5_Disp), "H_ReachACT")>
+    Public Sub ReachPassesGoBetweenTheTwoReachCells(form As Type, method As String)
+        Dim done As Boolean
+        Dim targets = Reach(form, method, 1, 1, done)
+        Assert.True(done)
+        Assert.Subset(New HashSet(Of Integer) From {0, 1}, targets)
+    End Sub
+
+    <Theory>
+    <InlineData(GetType(KZ_M5), "ReachACT")>
+    <InlineData(GetType(KZ_M5), "H_ReachACT")>
+    <InlineData(GetType(KZ_M5_Disp), "ReachACT")>
+    <InlineData(GetType(KZ_M5_Disp), "H_ReachACT")>
+    Public Sub ThreeCellReachOnTheDrawnCellEndsWithNoReachTime(form As Type, method As String)
+        Dim done As Boolean
+        Reach(form, method, 5, 0, done)
+        Assert.True(done)
+    End Sub
+
+    ' Draws without a reach, with the flash, and runs act once the given stage is reached.
+    Private Shared Function CloseDuring(stage As Func(Of KZ_M5, Boolean), act As Action(Of KZ_M5)) As Integer
+        Ui.Fresh()
+        kzmain.StpTime = 3 : kzmain.FrhTime = 3 : kzmain.FrzTime = 5 : kzmain.WakuUse = 2
+        kzmain.RchSyu = 0 : kzmain.RchUpPtr = 0
+        For i = 0 To 5
+            kzmain.Kcnt3(i) = True
+        Next
+        Ui.Run(AddressOf kzmain.KanriSet)
+        Dim f As New KZ_M5
+        Dim sw As New Stopwatch
+        Ui.Dialog(f, Sub()
+                         Dim tm As New Timer With {.Interval = 50}
+                         AddHandler tm.Tick, Sub()
+                                                 If Not stage(f) Then Exit Sub
+                                                 tm.Dispose()
+                                                 sw.Start()
+                                                 act(f)
+                                             End Sub
+                         tm.Start()
+                         Key(f, Keys.Enter)
+                     End Sub)
+        Return sw.ElapsedMilliseconds
+    End Function
+
+    <Fact>
+    Public Sub EscapeDuringTheFlashEndsTheDrawAtOnce()
+        Dim ms = CloseDuring(Function(f) f.TMR_BK3.Enabled, Sub(f) Key(f, Keys.Escape))
+        Assert.Contains(Ui.Seen, Function(s) s.StartsWith("確認:強制終了しますか"))
+        Assert.InRange(ms, 1, 3000)
+    End Sub
+
+    <Fact>
+    Public Sub ClosingTheWindowDuringTheSpinEndsTheDrawAtOnce()
+        Dim ms = CloseDuring(Function(f) CInt(Field(f, "DrmActLevel").GetValue(f)) = 2, Sub(f) f.Close())
+        Assert.InRange(ms, 1, 2000)
+    End Sub
+
+    <Fact>
+    Public Sub ClickDirectionIsTakenInTheWindow()
+        Ui.Fresh()
+        kzmain.DousaMode = 9 : kzmain.StpTime = 1 : kzmain.RehTime = 1 : kzmain.FrhTime = 1
+        kzmain.FormSizeA = False : kzmain.FormSizeX = 400 : kzmain.FormSizeY = 300
+        kzmain.FormPlaceX = 400 : kzmain.FormPlaceY = 300
+        Ui.Run(AddressOf kzmain.KanriSet)
+        Dim f As New KZ_M5
+        Dim forw As Short
+        Ui.Dialog(f, Sub()
+                         ' Near the bottom edge, which spins the drum with NTop rising.
+                         Cursor.Position = f.PointToScreen(New Point(200, 290))
+                         f.GetType().GetMethod("KZ_M5_MouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f, New MouseEventArgs(MouseButtons.Left, 1, 200, 290, 0)})
+                         forw = Field(f, "DrmForw").GetValue(f)
+                     End Sub)
+        Assert.Equal(1S, forw)
+    End Sub
+
     <Fact>
     Public Sub PlayWithNoTicketLeftSaysSo()
         Ui.Fresh()

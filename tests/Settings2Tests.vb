@@ -75,6 +75,9 @@ Public Class Settings2Tests
     <Fact>
     Public Sub MotionAutomaticFillsTheBars()
         Ui.Fresh()
+        ' A drum wider than high: the upright runs are measured on its height.
+        kzmain.DrmSizeCH = True : kzmain.DrmSizeXW = 400 : kzmain.DrmSizeXH = 40
+        Ui.Run(AddressOf kzmain.KanriSet)
         Dim bars As New List(Of Integer)
         Ui.Run(Sub()
                    Dim d = KUZIRA.My.MyProject.Forms.kze504_frs
@@ -89,7 +92,7 @@ Public Class Settings2Tests
         Assert.Equal(kzmain.GInt5, bars(0))
         Assert.Equal(kzmain.GReach5, bars(1))
         Assert.Equal(kzmain.GInt7, bars(2))
-        Assert.True(bars(0) > 0)
+        Assert.True(bars(0) >= 12)
         Assert.Contains(Ui.Seen, Function(s) s.StartsWith("自動設定:"))
     End Sub
 End Class

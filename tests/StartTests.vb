@@ -38,6 +38,29 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub DefaultCountsMakeTheTotals()
+        Ui.Fresh()
+        Ui.Run(AddressOf kzmain.DataInit)
+        Assert.Equal(30L, kzmain.Honsuu)
+        Assert.Equal(30L, kzmain.Zansuu)
+    End Sub
+
+    <Fact>
+    Public Sub SettingsThatCannotBeWrittenAreResetOnce()
+        Ui.Fresh()
+        ' Readable but not writable, even for root.
+        Dim rec = Path.Combine(AppDir, "KANKYOU.REC")
+        Process.Start("chattr", "+i " & rec).WaitForExit()
+        Ui.OnForm = AddressOf Ui.PressCreate
+        Try
+            Ui.Run(AddressOf kzmain.KanriSet)
+        Finally
+            Process.Start("chattr", "-i " & rec).WaitForExit()
+        End Try
+        Assert.Single(Ui.Seen, Function(s) s.StartsWith("くじらだ６:環境設定データを初期設定に戻します"))
+    End Sub
+
+    <Fact>
     Public Sub SettingsComeBackFromKankyouRec()
         Ui.Fresh()
         kzmain.Kcnt1(2) = "特賞"
