@@ -91,9 +91,18 @@ Public Class PlayTests
         Assert.Equal(-2 * w, left)
     End Sub
 
-    ' Runs a reach of the given kind from cell 0, with 1 and 2 as the other cells and 0 drawn,
-    ' and returns the cells that the passes headed for.
-    Private Shared Function Reach(form As Type, method As String, kind As Integer, rehTime As Integer, ByRef done As Boolean) As HashSet(Of Integer)
+    ' A reach of the given kind from cell 0, with 1 and 2 as the other cells and 0 drawn: kind 1
+    ' passes between 0 and 1, and kind 5 with no reach time ends at once on the drawn cell.
+    <Theory>
+    <InlineData(GetType(KZ_M5), "ReachACT", 1, 1)>
+    <InlineData(GetType(KZ_M5), "H_ReachACT", 1, 1)>
+    <InlineData(GetType(KZ_M5_Disp), "ReachACT", 1, 1)>
+    <InlineData(GetType(KZ_M5_Disp), "H_ReachACT", 1, 1)>
+    <InlineData(GetType(KZ_M5), "ReachACT", 5, 0)>
+    <InlineData(GetType(KZ_M5), "H_ReachACT", 5, 0)>
+    <InlineData(GetType(KZ_M5_Disp), "ReachACT", 5, 0)>
+    <InlineData(GetType(KZ_M5_Disp), "H_ReachACT", 5, 0)>
+    Public Sub ReachGoesOnlyToItsCellsAndEnds(form As Type, method As String, kind As Integer, rehTime As Integer)
         Ui.Fresh()
         kzmain.RehTime = rehTime
         Ui.Run(AddressOf kzmain.KanriSet)
@@ -117,31 +126,8 @@ Public Class PlayTests
                          tm.Dispose()
                          finished = Field(f, "ReachActDone").GetValue(f)
                      End Sub)
-        done = finished
-        Return targets
-    End Function
-
-    <Theory>
-    <InlineData(GetType(KZ_M5), "ReachACT")>
-    <InlineData(GetType(KZ_M5), "H_ReachACT")>
-    <InlineData(GetType(KZ_M5_Disp), "ReachACT")>
-    <InlineData(GetType(KZ_M5_Disp), "H_ReachACT")>
-    Public Sub ReachPassesGoBetweenTheTwoReachCells(form As Type, method As String)
-        Dim done As Boolean
-        Dim targets = Reach(form, method, 1, 1, done)
-        Assert.True(done)
+        Assert.True(finished)
         Assert.Subset(New HashSet(Of Integer) From {0, 1}, targets)
-    End Sub
-
-    <Theory>
-    <InlineData(GetType(KZ_M5), "ReachACT")>
-    <InlineData(GetType(KZ_M5), "H_ReachACT")>
-    <InlineData(GetType(KZ_M5_Disp), "ReachACT")>
-    <InlineData(GetType(KZ_M5_Disp), "H_ReachACT")>
-    Public Sub ThreeCellReachOnTheDrawnCellEndsWithNoReachTime(form As Type, method As String)
-        Dim done As Boolean
-        Reach(form, method, 5, 0, done)
-        Assert.True(done)
     End Sub
 
     ' Draws without a reach, with the flash, and runs act once the given stage is reached.
