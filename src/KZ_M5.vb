@@ -610,7 +610,7 @@ ERR00:
 
             ' DousaMode picks the direction. DrmForw 0 and 1 spin PIC1 (NTop falling or rising),
             ' and 2 and 3 spin PXC1. Mode 5 alternates 1 and 0, mode 6 alternates 2 and 3, and
-            ' mode 7 runs 1, 2, 3, 0 and repeats. Mode 8 is random, and mode 9 uses the screen
+            ' mode 7 runs 1, 2, 3, 0 and repeats. Mode 8 is random, and mode 9 uses the window
             ' region of the starting click from DrmFF. DrmForwKP carries the alternation between
             ' draws.
             DrmForw = 0
