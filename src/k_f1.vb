@@ -25,7 +25,7 @@ Public Class k_f1
         ' the confirmation that follows is the only way to back out.
         SaveFileDialog1.ShowDialog()
         Fname = SaveFileDialog1.FileName
-        If UCase(A_string.Right((Space(4) & Fname.ToUpper), 4)) <> ".ENK" Then Fname = Fname & ".enk"
+        If UCase(Strings.Right((Space(4) & Fname.ToUpper), 4)) <> ".ENK" Then Fname = Fname & ".enk"
 
         If UCase(Fname) = ".ENK" Then
             MsgBox("ファイル名がありません！")

@@ -443,7 +443,7 @@ ERR_SIKOUTEST1:
         Dim szStep As String
 
         szStep = Str(NM)
-        FNS = XString.Right(szStep, Len(szStep) - 1)
+        FNS = Strings.Right(szStep, Len(szStep) - 1)
 
     End Function
     ''' <summary>
@@ -453,7 +453,7 @@ ERR_SIKOUTEST1:
         Dim szStep As String
 
         szStep = Str(NM)
-        FNSX = XString.Right(szStep, Len(szStep) - 1)
+        FNSX = Strings.Right(szStep, Len(szStep) - 1)
 
     End Function
 
