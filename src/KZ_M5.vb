@@ -254,8 +254,7 @@ Public Class KZ_M5
             If DRMACT = True Then
                 Dim Cho As Long
                 Cho = MsgBox("強制終了しますか？", vbYesNo Or vbCritical Or vbQuestion, "確認")
-                ' 6 is the Yes result of MsgBox.
-                If Cho = 6 Then
+                If Cho = vbYes Then
                     FcEnd = True
                     Me.Close()
                     Exit Sub

@@ -161,9 +161,9 @@ ERRJMP:
         '[1] 画像関係テーブル設定
         er_MSG = "画像設定"
         GazouReadFlg = False
-        GAM_W = GetSystemMetrics(0)
+        GAM_W = GetSystemMetrics(SM_CXSCREEN)
         ' Aspect ratio times 100, rounded. For example, 1920x1080 gives Fix(177.78 + 0.5) = 178.
-        GAM_H = GetSystemMetrics(1)
+        GAM_H = GetSystemMetrics(SM_CYSCREEN)
         '-------------------
         DrmHLSOK = Fix(100 * GAM_W / GAM_H + 0.5)
 

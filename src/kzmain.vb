@@ -693,11 +693,10 @@ KanriREADERR:
         FileOpen(j, FlNameK, OpenMode.Output)
 
 
-        ' Indexes 0 and 1 give the primary screen's width and height in pixels. The base size
-        ' saved below is therefore always the current screen's, whatever BS_GAM_W and BS_GAM_H
-        ' held before.
-        GAM_W = GetSystemMetrics(0)
-        GAM_H = GetSystemMetrics(1)
+        ' The base size saved below is always the current screen's, whatever BS_GAM_W and
+        ' BS_GAM_H held before.
+        GAM_W = GetSystemMetrics(SM_CXSCREEN)
+        GAM_H = GetSystemMetrics(SM_CYSCREEN)
         BS_GAM_W = GAM_W
         BS_GAM_H = GAM_H
 
@@ -1121,8 +1120,8 @@ DataReadERR:
         Next
 
 
-        GAM_W = GetSystemMetrics(0)
-        GAM_H = GetSystemMetrics(1)
+        GAM_W = GetSystemMetrics(SM_CXSCREEN)
+        GAM_H = GetSystemMetrics(SM_CYSCREEN)
 
         BS_GAM_W = GAM_W
         BS_GAM_H = GAM_H
