@@ -34,16 +34,10 @@ Public Class kmenu
     Private Sub kmenu_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         Me.Dispose()
     End Sub
-    ''' <summary>
-    ''' Despite its name, this handler is wired to MN202 (本数/確率), so that item opens k_rnd1.
-    ''' </summary>
-    Private Sub MN201_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MN202.Click
+    Private Sub MN202_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MN202.Click
         k_rnd1.ShowDialog()
     End Sub
-    ''' <summary>
-    ''' Despite its name, this handler is wired to MN201 (種類/表現), so that item opens kza_data.
-    ''' </summary>
-    Private Sub MN202_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MN201.Click
+    Private Sub MN201_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MN201.Click
         kza_data.ShowDialog()
     End Sub
     Private Sub MN203_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MN203.Click
@@ -59,12 +53,10 @@ Public Class kmenu
 
         On Error GoTo ERRJMP
 
-        Dim EndJMP As String
         '[3] PDFファイル実行
-        EndJMP = fn
         ' start takes its first quoted argument as a window title, so the empty "" keeps the PDF
         ' path from being read as the title.
-        Shell(Environ("ComSpec") & " /c start """" """ & EndJMP & """", AppWinStyle.MinimizedFocus)
+        Shell(Environ("ComSpec") & " /c start """" """ & fn & """", AppWinStyle.MinimizedFocus)
 
         '[4] 終了
 EndSUIKUI:
@@ -162,9 +154,9 @@ ERRJMP:
         er_MSG = "画像設定"
         GazouReadFlg = False
         GAM_W = GetSystemMetrics(SM_CXSCREEN)
-        ' Aspect ratio times 100, rounded. For example, 1920x1080 gives Fix(177.78 + 0.5) = 178.
         GAM_H = GetSystemMetrics(SM_CYSCREEN)
         '-------------------
+        ' Aspect ratio times 100, rounded. For example, 1920x1080 gives Fix(177.78 + 0.5) = 178.
         DrmHLSOK = Fix(100 * GAM_W / GAM_H + 0.5)
 
         '[2] 二重起動チェック
