@@ -1,13 +1,13 @@
 Option Compare Text
 Public Class k_id
     Private PassHyo As Boolean
-    Private Sub S_id_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub k_id_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' Disposing here means the next My.Forms access to this form builds a new instance, so
         ' Load runs again and rereads the record.
         Me.Dispose()
     End Sub
 
-    Private Sub S_id_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub k_id_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim MsgT1, MsgT2, MsgT3 As String
         MsgT1 = ""
         MsgT2 = ""
