@@ -443,9 +443,9 @@ Public Class KZ_M5
         LB2.Visible = True
         System.Windows.Forms.Application.DoEvents()
 
-        Me.BackColor = System.Drawing.ColorTranslator.FromWin32(CInt(C7_Win1))
-        PicBack.BackColor = System.Drawing.ColorTranslator.FromWin32(CInt(C7_Win1))
-        If BackGamUse = 1 Then Me.TransparencyKey = System.Drawing.ColorTranslator.FromWin32(CInt(C7_Win1))
+        Me.BackColor = System.Drawing.ColorTranslator.FromWin32(C7_Win1)
+        PicBack.BackColor = System.Drawing.ColorTranslator.FromWin32(C7_Win1)
+        If BackGamUse = 1 Then Me.TransparencyKey = System.Drawing.ColorTranslator.FromWin32(C7_Win1)
 
         PicBack.Width = DrmSizeXW
         PicBack.Height = DrmSizeXH
@@ -489,7 +489,7 @@ Public Class KZ_M5
         FSR2.Close()
 
         If BackGamUse = 2 Then
-            Me.BackgroundImage = DirectCast(New System.Drawing.Bitmap(System.Drawing.Bitmap.FromFile(BackGamFnm)), System.Drawing.Image)
+            Me.BackgroundImage = New System.Drawing.Bitmap(System.Drawing.Bitmap.FromFile(BackGamFnm))
         End If
         ' Speeds are in pixels per tick from the cell size: TopSpeed is a tenth of a cell, TopINC
         ' a 200th and TopDEC a 500th, each at least 1. Example: a 300-pixel cell gives TopSpeed 30
@@ -529,8 +529,8 @@ Public Class KZ_M5
         For NM As Integer = 0 To 15
             ' Offsets are filled for all 16 slots whether or not Kind uses them, so prize indices
             ' must stay within 0 to 15.
-            Vdat(NM) = CLng(GAM_H2 * NM)
-            Vdat2(NM) = CLng(GAM_W2 * NM)
+            Vdat(NM) = GAM_H2 * NM
+            Vdat2(NM) = GAM_W2 * NM
         Next
         ' Starts with cell NMX at the top of the window.
         NTop = -Vdat(NMX)
@@ -1571,7 +1571,7 @@ ENDS:
 
         Me.Cursor = New System.Windows.Forms.Cursor(My.Application.Info.DirectoryPath + "\go.ico")
         If BackGamUse = 0 Then
-            Me.BackColor = System.Drawing.ColorTranslator.FromWin32(CInt(C7_Win1))
+            Me.BackColor = System.Drawing.ColorTranslator.FromWin32(C7_Win1)
         End If
     End Sub
 
@@ -1630,9 +1630,9 @@ ENDS:
 
         Wd2 = 20       '------変更するポイントベース
         If BackGamUse = 0 Then
-            Me.BackColor = System.Drawing.ColorTranslator.FromWin32(CInt(C7_Win1))
+            Me.BackColor = System.Drawing.ColorTranslator.FromWin32(C7_Win1)
         End If
-        LB1.ForeColor = System.Drawing.ColorTranslator.FromWin32(CInt(C7_Win2))
+        LB1.ForeColor = System.Drawing.ColorTranslator.FromWin32(C7_Win2)
         ' AutoSize must be on while measuring so Width and Height follow the font. Afterwards the
         ' label is fixed to one cell and centred.
         LB1.AutoSize = True

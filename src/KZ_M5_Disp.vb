@@ -204,8 +204,8 @@ Public Class KZ_M5_Disp
         End If
         Me.Width = GAM_W3
         Me.Height = GAM_H3
-        Me.LB2.Left = CInt((GAM_W3 - Me.LB2.Width) / 2)
-        Me.LB2.Top = CInt((GAM_H3 - Me.LB2.Height) / 2)
+        Me.LB2.Left = (GAM_W3 - Me.LB2.Width) / 2
+        Me.LB2.Top = (GAM_H3 - Me.LB2.Height) / 2
         Me.LB2.Visible = True
         ' DoEvents lets the loading label paint before the slower image loading below.
         System.Windows.Forms.Application.DoEvents()
@@ -302,7 +302,7 @@ Public Class KZ_M5_Disp
         NTop2 = -Vdat2(Me.NMX)
 
         Me.PIC1.Left = 0
-        Me.PIC1.Top = CInt(NTop)
+        Me.PIC1.Top = NTop
 
         Me.PXC1.Top = 0
         Me.PXC1.Left = NTop2
@@ -664,7 +664,7 @@ L0:
                 End If
             End If
 
-            Me.PIC1.Top = CInt(NTop)
+            Me.PIC1.Top = NTop
             System.Windows.Forms.Application.DoEvents()
             If DrmActLevel = 11 Then Exit Do
             ' The stop cursor shows, and UseStop is set, only at full speed (level 2) and when
@@ -949,7 +949,7 @@ L0:
                     NTop = NTop - HeGK
                 End If
             End If
-            Me.PIC1.Top = CInt(NTop)
+            Me.PIC1.Top = NTop
             System.Windows.Forms.Application.DoEvents()
         Loop
         System.Windows.Forms.Application.DoEvents()
@@ -1048,7 +1048,7 @@ L0:
                     End If
             End Select
             Mleft = Mleft + Madd
-            Me.PIC2.Left = CInt(Mleft - 1)
+            Me.PIC2.Left = Mleft - 1
             Me.PIC2.Top = 0
             System.Windows.Forms.Application.DoEvents()
         Loop
@@ -1135,7 +1135,7 @@ L0:
                 End If
             End If
             Me.PIC1.Left = 0
-            Me.PIC1.Top = CInt(NTop)
+            Me.PIC1.Top = NTop
             System.Windows.Forms.Application.DoEvents()
         Loop
         System.Windows.Forms.Application.DoEvents()
@@ -1288,7 +1288,7 @@ L0:
                     Exit Do
             End Select
             Mleft = Mleft + Madd
-            Me.PIC2.Left = CInt(Mleft - 1)
+            Me.PIC2.Left = Mleft - 1
             Me.PIC2.Top = 0
             System.Windows.Forms.Application.DoEvents()
         Loop
@@ -1588,7 +1588,7 @@ L0:
                 End If
             End If
             PXC1.Top = 0
-            PXC1.Left = CInt(NTop2)
+            PXC1.Left = NTop2
             System.Windows.Forms.Application.DoEvents()
             If DrmActLevel = 11 Then Exit Do
             If DrmActLevel >= 2 And IconLevel = 1 And KeyStpUse = True Then
@@ -1790,7 +1790,7 @@ L0:
                     NTop2 = NTop2 - HeGK2
                 End If
             End If
-            Me.PXC1.Left = CInt(NTop2)
+            Me.PXC1.Left = NTop2
             System.Windows.Forms.Application.DoEvents()
         Loop
         System.Windows.Forms.Application.DoEvents()
@@ -1891,7 +1891,7 @@ L0:
                     End If
             End Select
             Mleft = Mleft + Madd
-            Me.PIC2.Top = CInt(Mleft - 1)
+            Me.PIC2.Top = Mleft - 1
             System.Windows.Forms.Application.DoEvents()
         Loop
 
@@ -1977,7 +1977,7 @@ L0:
                     NTop2 = NTop2 + HeGK2
                 End If
             End If
-            Me.PXC1.Left = CInt(NTop2)
+            Me.PXC1.Left = NTop2
             System.Windows.Forms.Application.DoEvents()
         Loop
         System.Windows.Forms.Application.DoEvents()
@@ -2122,7 +2122,7 @@ L0:
                     Exit Do
             End Select
             Mleft = Mleft + Madd
-            Me.PIC2.Top = CInt(Mleft - 1)
+            Me.PIC2.Top = Mleft - 1
             System.Windows.Forms.Application.DoEvents()
         Loop
         Me.PIC2.Top = -GAM_H2 - 1

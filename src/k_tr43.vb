@@ -156,7 +156,7 @@ Public Class k_tr43
         If isMouseDown And SZFLG <= 4 Then
             rz = XYSabun(X, Y, x1, y1, w1, h1, SZFLG)
         End If
-        LB1.Text = SZFLG : LB2.Text = CStr(msStartP.X) & " " & msStartP.Y
+        LB1.Text = SZFLG : LB2.Text = msStartP.X & " " & msStartP.Y
         PIC1.Invalidate()
     End Sub
     ''' <summary>

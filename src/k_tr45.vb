@@ -24,7 +24,7 @@ Public Class k_tr45
 
         Try
             For i = 0 To 8
-                PicNM(i) = "Picx" & CStr(i)
+                PicNM(i) = "Picx" & i
             Next i
 
             ' Lookup by name only finds the pictures because they sit directly on the form, not

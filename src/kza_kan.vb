@@ -19,7 +19,7 @@ Public Class kza_kan
         CMB1.SelectedIndex = DousaMode - 1
         CMB2.Items.Add("ランダム")
         For i = 1 To Kind
-            CMB2.Items.Add(CStr(i) & ":" & Kcnt1(i - 1))
+            CMB2.Items.Add(i & ":" & Kcnt1(i - 1))
         Next
         If DispStartNo >= 1 And DispStartNo <= Kind Then CMB2.SelectedIndex = DispStartNo Else CMB2.SelectedIndex = 0
         CHK1.Checked = KeyStpUse

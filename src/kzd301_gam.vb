@@ -11,8 +11,8 @@ Public Class kzd301_gam
 
     Private Sub kzd301_gam_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call KanriRead()
-        LBP.BackColor = ColorTranslator.FromWin32(CInt(C7_Win1))
-        LBP.ForeColor = ColorTranslator.FromWin32(CInt(C7_Win2))
+        LBP.BackColor = ColorTranslator.FromWin32(C7_Win1)
+        LBP.ForeColor = ColorTranslator.FromWin32(C7_Win2)
         LBP.Font = New Font(C7_Win_Name, 48, If(C7_Win_Bold, FontStyle.Bold, FontStyle.Regular))
         LBP.Text = Kcnt1(0)
     End Sub
