@@ -799,13 +799,12 @@ ERR00:
     ''' 3 to 10 bring cell TSdx exactly to the window top, and level 11 ends the loop.
     ''' </summary>
     Private Sub DrmMovAct()
-        Dim Cho As Long
         Dim W As Long
         Dim KOSA As Long
 
         Do
             If FcEnd Then Exit Sub
-            If GInt5 > 0 Then Cho = TMwaitMM(GInt5)
+            If GInt5 > 0 Then Call TMwaitMM(GInt5)
 
             If DrmForw = 0 Then KOSA = DrmSabun(TSdx, 0)
             If DrmForw = 1 Then KOSA = DrmSabun(TSdx, 1)
@@ -915,18 +914,16 @@ ERR00:
     ''' and 5 a three-cell slide (ReachPt5).
     ''' </summary>
     Private Sub ReachACT()
-        Dim NTANI As Long
         Dim RCHOK As Boolean
-        Dim Cho As Long
         Dim Jikan As Double
 
         ' Composite layouts: for 4 the cells run TSdx then TSdx2 from the left; for 5 they run
         ' TSdx2, TSdx, TSdx3.
         If StpReachsyu = 4 Then
-            NTANI = PicRchSet(TSdx, TSdx2)      'SET REACH IMAGE
+            Call PicRchSet(TSdx, TSdx2)      'SET REACH IMAGE
         End If
         If StpReachsyu = 5 Then
-            NTANI = PicRchSet3(TSdx2, TSdx, TSdx3)
+            Call PicRchSet3(TSdx2, TSdx, TSdx3)
         End If
         PreNMX = TSdx
         NMX = TSdx2
@@ -966,7 +963,7 @@ ERR00:
 
                         PIC1.Visible = True
                         PIC2.Visible = False
-                        Cho = TMwaitMM(300)
+                        Call TMwaitMM(300)
                     Case 5  ' リーチ３使った場合
                         ' ReachPt5 starts on the middle cell TSdx. RStop ends it on the right cell
                         ' TSdx3 and LStop on the left cell TSdx2.
@@ -981,7 +978,7 @@ ERR00:
 
                         PIC1.Visible = True
                         PIC2.Visible = False
-                        Cho = TMwaitMM(300)
+                        Call TMwaitMM(300)
 
 
                 End Select
@@ -992,7 +989,7 @@ ERR00:
                 Do Until RCHOK = True
                     Application.DoEvents()
                 Loop
-                Cho = TMwaitMM(300)
+                Call TMwaitMM(300)
                 Call SndSTP()
                 Call SndGO(Kcnt2(SDX) + 1)
                 Exit Do
@@ -1113,7 +1110,6 @@ ERR00:
     ''' </summary>
     Private Function ReachPt1(ByVal N1 As Integer, ByVal N2 As Integer) As Boolean
 
-        Dim Cho As Long
         Dim W As Long
         Dim KOSA As Long
         Dim RET As Boolean = False
@@ -1121,7 +1117,7 @@ ERR00:
         DrmActLevel2 = 1
         Do
             If FcEnd Then GoTo ENDS1
-            If GReach5 > 0 Then Cho = TMwaitMM(GReach5)
+            If GReach5 > 0 Then Call TMwaitMM(GReach5)
 
             If DrmForw = 0 Then KOSA = DrmSabun(N2, 0)
             If DrmForw = 1 Then KOSA = DrmSabun(N2, 1)
@@ -1204,7 +1200,6 @@ ENDS1:
     Private Function ReachPt2(ByVal N1 As Integer, ByVal N2 As Integer, ByVal HFStop As Boolean) As Boolean
         '-------------------------------------------------------リーチ確定　横
 
-        Dim Cho As Long
         Dim W As Long
         Dim KOSA As Long
         Dim RET As Boolean = False
@@ -1233,7 +1228,7 @@ ENDS1:
                 GoTo ENDS
             End If
 
-            If GReach6 > 0 Then Cho = TMwaitMM(GReach6)
+            If GReach6 > 0 Then Call TMwaitMM(GReach6)
             W = W + 1
 
             ' KOSA is the distance left to -GAM_W2, where the second cell fills the window.
@@ -1306,7 +1301,6 @@ ENDS:
     ''' </summary>
     Private Function ReachPt3(ByVal N1 As Integer, ByVal N2 As Integer) As Boolean
 
-        Dim Cho As Long
         Dim W As Long
         Dim KOSA As Long
         Dim RET As Boolean = False
@@ -1317,7 +1311,7 @@ ENDS:
                 GoTo ENDS1
             End If
 
-            If GReach5 > 0 Then Cho = TMwaitMM(GReach5)
+            If GReach5 > 0 Then Call TMwaitMM(GReach5)
             If DrmForw = 0 Then KOSA = DrmSabun(N2, 1)
             If DrmForw = 1 Then KOSA = DrmSabun(N2, 0)
 
@@ -1400,7 +1394,6 @@ ENDS1:
     ''' to 1 within MaxS3. DrmSizePt 100 gives 20, 40 and 10, with floors of 2, 10 and 5.
     ''' </summary>
     Private Function ReachPt5(ByVal RStop As Boolean, ByVal LStop As Boolean) As Boolean  '--------リーチ止まり確定　横
-        Dim Cho As Long
         Dim W As Long
 
         Dim KOSA As Long
@@ -1434,7 +1427,7 @@ ENDS1:
                 RET = True
                 GoTo ENDS
             End If
-            If GReach6 > 0 Then Cho = TMwaitMM(GReach6)
+            If GReach6 > 0 Then Call TMwaitMM(GReach6)
             W = W + 1
 
             ' KOSA is the distance left to Mleft = -2 * GAM_W2 and KOSB the distance left to
@@ -1562,8 +1555,7 @@ ENDS:
     ''' Holds the result for FrzTime, scaled by 1000 for TMwaitMM, before a new draw may start.
     ''' </summary>
     Private Sub DRM_Stop()
-        Dim Cho As Long
-        Cho = TMwaitMM(1000 * FrzTime)
+        Call TMwaitMM(1000 * FrzTime)
         DRMACT = False
         KeySX = False
         DrmActLevel = 0
@@ -1581,8 +1573,7 @@ ENDS:
     End Sub
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
-        Dim NTANI As Long
-        NTANI = PicRchSet(4, 3)      'SET REACH IMAGE
+        Call PicRchSet(4, 3)      'SET REACH IMAGE
 
         PIC2.Visible = True
         PIC1.Visible = False
@@ -1711,7 +1702,6 @@ ENDS:
     Private Sub DrmMovTest()
         Dim KOSB As Object
         Dim KOSA As Object
-        Dim TCW As Long
         Dim TCW2 As Long
         Dim WT As Integer
 
@@ -1739,7 +1729,7 @@ ENDS:
             KOSB = timeGetTime()
 
             Do
-                If WT > 0 Then TCW = TMwaitMM(WT)
+                If WT > 0 Then Call TMwaitMM(WT)
                 NTop -= NTopAdd
                 If NTop < -Vdat(1) Then Exit Do
                 PIC1.Top = NTop
@@ -1770,7 +1760,7 @@ SUIHEI:
             PXC1.Top = 0
             NTop2 = 0
             Do
-                If WT > 0 Then TCW = TMwaitMM(WT)
+                If WT > 0 Then Call TMwaitMM(WT)
                 NTop2 -= NTopAdd
                 If NTop2 < -Vdat2(1) Then Exit Do
                 PXC1.Left = NTop2
@@ -1799,7 +1789,6 @@ ENDS:
     ''' </summary>
     Private Sub DrmMovTest1()
 
-        Dim TCWB As Long
 
         UseStop = True
         Me.Cursor = New System.Windows.Forms.Cursor(My.Application.Info.DirectoryPath + "\stop.ico")
@@ -1808,7 +1797,7 @@ ENDS:
         NTopAdd = 0
         Do
             If FcEnd Then Exit Sub
-            TCWB = TMwaitMM(TstWait)
+            Call TMwaitMM(TstWait)
             If NTopAdd < TopSpeed Then '開始から加速中
                 NTopAdd += TopINC
             Else
@@ -1826,14 +1815,13 @@ ENDS:
     ''' </summary>
     Private Sub DrmMovTest3()
 
-        Dim TCWB As Long
         Dim RCHOK As Boolean
 
         Me.Cursor = New System.Windows.Forms.Cursor(My.Application.Info.DirectoryPath + "\stop.ico")
         PIC2.Left = 0
         PIC2.Top = 0
 
-        TCWB = PicRchSet(0, 1)
+        Call PicRchSet(0, 1)
         PIC2.Visible = True
         PIC1.Visible = False
         PXC1.Visible = False
@@ -1841,7 +1829,7 @@ ENDS:
 
         Do
             If FcEnd Then Exit Sub
-            TCWB = TMwaitMM(300)
+            Call TMwaitMM(300)
             RCHOK = ReachPt2(1, 0, False)
             Do Until RCHOK
                 Application.DoEvents()
@@ -1855,14 +1843,13 @@ ENDS:
     ''' </summary>
     Private Sub DrmMovTest_H3()
 
-        Dim TCWB As Long
         Dim RCHOK As Boolean
 
         Me.Cursor = New System.Windows.Forms.Cursor(My.Application.Info.DirectoryPath + "\stop.ico")
 
         PIC2.Left = 0
         PIC2.Top = 0
-        TCWB = H_PicRchSet(0, 1) 'SET REACH IMAGE
+        Call H_PicRchSet(0, 1) 'SET REACH IMAGE
 
         PIC2.Visible = True
         PIC1.Visible = False
@@ -1871,7 +1858,7 @@ ENDS:
 
         Do
             If FcEnd Then Exit Sub
-            TCWB = TMwaitMM(300)
+            Call TMwaitMM(300)
             RCHOK = H_ReachPt2(1, 0, False)
             Do Until RCHOK
                 Application.DoEvents()
@@ -1912,7 +1899,6 @@ ENDS:
     ''' </summary>
     Private Sub DrmMovTest_H1()
 
-        Dim TCWB As Long
 
         UseStop = True
 
@@ -1924,7 +1910,7 @@ ENDS:
         NTopAdd = 0
         Do
             If FcEnd Then Exit Sub
-            TCWB = TMwaitMM(TstWait)
+            Call TMwaitMM(TstWait)
             If NTopAdd < TopSpeed2 Then '開始から加速中
                 NTopAdd += TopINC2
             Else
@@ -2115,16 +2101,14 @@ ENDS:
     ''' stacked composite.
     ''' </summary>
     Private Sub H_ReachACT()
-        Dim NTANI As Long
         Dim RCHOK As Boolean
-        Dim Cho As Long
         Dim Jikan As Double
 
         If StpReachsyu = 4 Then
-            NTANI = H_PicRchSet(TSdx, TSdx2)      'SET REACH IMAGE
+            Call H_PicRchSet(TSdx, TSdx2)      'SET REACH IMAGE
         End If
         If StpReachsyu = 5 Then
-            NTANI = H_PicRchSet3(TSdx2, TSdx, TSdx3)      'SET REACH IMAGE
+            Call H_PicRchSet3(TSdx2, TSdx, TSdx3)      'SET REACH IMAGE
         End If
 
         PreNMX = TSdx
@@ -2160,7 +2144,7 @@ ENDS:
                         PXC1.Left = -Vdat2(SDX)
                         NTop2 = -Vdat2(SDX)
 
-                        Cho = TMwaitMM(300)
+                        Call TMwaitMM(300)
                         PXC1.Visible = True
                         PIC2.Visible = False
                     Case 5
@@ -2173,7 +2157,7 @@ ENDS:
                         PXC1.Left = -Vdat2(SDX)
                         NTop2 = -Vdat2(SDX)
 
-                        Cho = TMwaitMM(300)
+                        Call TMwaitMM(300)
                         PXC1.Visible = True
                         PIC2.Visible = False
 
@@ -2182,7 +2166,7 @@ ENDS:
                 Do Until RCHOK = True
                     Application.DoEvents()
                 Loop
-                Cho = TMwaitMM(300)
+                Call TMwaitMM(300)
                 Call SndSTP()
                 Call SndGO(Kcnt2(SDX) + 1)
                 Exit Do
@@ -2224,7 +2208,6 @@ ENDS:
     ''' </summary>
     Private Function H_ReachPt1(ByVal N1 As Integer, ByVal N2 As Integer) As Boolean
 
-        Dim Cho As Long
         Dim W As Long
         Dim KOSA As Long
         Dim RET As Boolean = False
@@ -2232,7 +2215,7 @@ ENDS:
         DrmActLevel2 = 1
         Do
             If FcEnd Then GoTo ENDS1
-            If GReach7 > 0 Then Cho = TMwaitMM(GReach7)
+            If GReach7 > 0 Then Call TMwaitMM(GReach7)
             If DrmForw = 2 Then KOSA = H_DrmSabun(N2, 0)
             If DrmForw = 3 Then KOSA = H_DrmSabun(N2, 1)
 
@@ -2312,7 +2295,6 @@ ENDS1:
     ''' </summary>
     Private Function H_ReachPt2(ByVal N1 As Integer, ByVal N2 As Integer, ByVal HFStop As Boolean) As Boolean  '横　間延び
 
-        Dim Cho As Long
         Dim W As Long
         Dim KOSA As Long
         Dim RET As Boolean = False
@@ -2342,7 +2324,7 @@ ENDS1:
                 RET = True
                 GoTo ENDS
             End If
-            If GReach8 > 0 Then Cho = TMwaitMM(GReach8)
+            If GReach8 > 0 Then Call TMwaitMM(GReach8)
             W += 1
 
             KOSA = Mleft + GAM_H2
@@ -2417,7 +2399,6 @@ ENDS:
     ''' </summary>
     Private Function H_ReachPt3(ByVal N1 As Integer, ByVal N2 As Integer) As Boolean
 
-        Dim Cho As Long
         Dim W As Long
         Dim KOSA As Long
         Dim RET As Boolean = False
@@ -2425,7 +2406,7 @@ ENDS:
         DrmActLevel2 = 1
         Do
             If FcEnd Then GoTo ENDS1
-            If GReach7 > 0 Then Cho = TMwaitMM(GReach7)
+            If GReach7 > 0 Then Call TMwaitMM(GReach7)
             If DrmForw = 2 Then KOSA = H_DrmSabun(N2, 1)
             If DrmForw = 3 Then KOSA = H_DrmSabun(N2, 0)
 
@@ -2505,7 +2486,6 @@ ENDS1:
     ''' </summary>
     Private Function H_ReachPt5(ByVal RStop As Boolean, ByVal LStop As Boolean) As Boolean   '横　戻り抜き
 
-        Dim Cho As Long
         Dim W As Long
 
         Dim KOSA As Long
@@ -2538,7 +2518,7 @@ ENDS1:
                 RET = True
                 GoTo ENDS
             End If
-            If GReach8 > 0 Then Cho = TMwaitMM(GReach8)
+            If GReach8 > 0 Then Call TMwaitMM(GReach8)
             W += 1
 
             KOSA = Mleft + 2 * GAM_H2
@@ -2781,13 +2761,12 @@ ENDS:
         System.Windows.Forms.Application.DoEvents()
         Call WakuPaintStart()
         Dim WT As Integer
-        Dim TCW As Long
 
         If RollSpeedCheck Then
             RollSpeedCheck = False
             For WT = 0 To 2
                 Call DrmMovTest()                 '速度設定確認
-                TCW = TMwaitMM(500)
+                Call TMwaitMM(500)
                 System.Windows.Forms.Application.DoEvents()
             Next
             If RollCall = 0 Then

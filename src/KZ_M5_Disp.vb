@@ -566,11 +566,10 @@ L0:
     End Function
     Private Sub DrmMovAct()
         Dim Nsabun As Long
-        Dim Wt_Added As Long
         Do
             If FcEnd = True Then Exit Do
             If GInt5 > 0 Then
-                Wt_Added = TMwaitMM(GInt5)
+                Call TMwaitMM(GInt5)
             End If
             If DrmForw = 0 Then
                 Nsabun = DrmSabun(TSdx, 0)
@@ -688,14 +687,13 @@ L0:
     ''' </summary>
     Private Sub ReachACT()
         Dim RchPtJDG As Boolean
-        Dim vv As Long
         ' Kinds 4 and 5 slide a composite picture in PIC2 instead of rolling the strip, so it is
         ' built once here before the loop.
         If StpReachsyu = 4 Then
-            vv = PicRchSet(TSdx, TSdx2)
+            Call PicRchSet(TSdx, TSdx2)
         End If
         If StpReachsyu = 5 Then
-            vv = PicRchSet3(TSdx2, TSdx, TSdx3)
+            Call PicRchSet3(TSdx2, TSdx, TSdx3)
         End If
         PreNMX = TSdx
         NMX = TSdx2
@@ -737,7 +735,7 @@ L0:
                         NTop = -Vdat(SDX)
                         Me.PIC1.Visible = True
                         Me.PIC2.Visible = False
-                        vv = TMwaitMM(300)
+                        Call TMwaitMM(300)
                     Case 5
                         If TSdx <> SDX Then
                             ' In the three-picture composite the picture on show is TSdx. Sliding
@@ -752,7 +750,7 @@ L0:
                         NTop = -Vdat(SDX)
                         Me.PIC1.Visible = True
                         Me.PIC2.Visible = False
-                        vv = TMwaitMM(300)
+                        Call TMwaitMM(300)
                 End Select
                 If FcEnd = True Then
                     Exit Sub
@@ -761,7 +759,7 @@ L0:
                     If RchPtJDG = True Then Exit Do
                     System.Windows.Forms.Application.DoEvents()
                 Loop
-                vv = TMwaitMM(300)
+                Call TMwaitMM(300)
                 Call SndSTP()
                 Call SndGO(Kcnt2(SDX) + 1)
                 ' snd_max is SndLength / 100 ticks of Tmr_Snd, which keeps the default 100 ms
@@ -881,9 +879,8 @@ L0:
         ReachPt1 = False
         Do
             If FcEnd = True Then Exit Function
-            Dim Wt_Added As Long
             If GReach5 > 0 Then
-                Wt_Added = TMwaitMM(GReach5)
+                Call TMwaitMM(GReach5)
             End If
             If DrmForw = 0 Then
                 Nsabun = DrmSabun(N2, 0)
@@ -963,7 +960,6 @@ L0:
     ''' and to 1 within 10.
     ''' </summary>
     Private Function ReachPt2(ByVal N1 As Integer, ByVal N2 As Integer, ByVal HFStop As Boolean) As Boolean
-        Dim Wt_Added As Long
         ReachPt2 = False
         DrmActLevel2 = 1
         Mleft = 0
@@ -985,7 +981,7 @@ L0:
                 Exit Function
             End If
             If GReach6 > 0 Then
-                Wt_Added = TMwaitMM(GReach6)
+                Call TMwaitMM(GReach6)
             End If
             Dim waku As Long
             waku = waku + 1
@@ -1066,9 +1062,8 @@ L0:
         ReachPt3 = False
         Do
             If FcEnd = True Then Exit Function
-            Dim Wt_Added As Long
             If GReach5 > 0 Then
-                Wt_Added = TMwaitMM(GReach5)
+                Call TMwaitMM(GReach5)
             End If
             If DrmForw = 0 Then
                 Nsabun = DrmSabun(N2, 1)
@@ -1149,7 +1144,6 @@ L0:
     ''' DrmSizePt, with floors of 2, 10 and 5.
     ''' </summary>
     Private Function ReachPt5(ByVal RStop As Boolean, ByVal LStop As Boolean) As Boolean
-        Dim Wt_Added As Long
         ReachPt5 = False
         DrmActLevel2 = 1
         Mleft = -GAM_W2
@@ -1179,7 +1173,7 @@ L0:
             End If
 
             If GReach6 > 0 Then
-                Wt_Added = TMwaitMM(GReach6)
+                Call TMwaitMM(GReach6)
             End If
             Dim waku As Long
             waku = waku + 1
@@ -1312,8 +1306,7 @@ L0:
     ''' counting the result sound. Then it clears the draw flags so the next draw can start.
     ''' </summary>
     Private Sub DRM_Stop()
-        Dim Wt_Added As Long
-        Wt_Added = TMwaitMM(1000 * FrzTime)
+        Call TMwaitMM(1000 * FrzTime)
         Do
             If Tmr_Snd.Enabled = False Or FcEnd = True Then Exit Do
             System.Windows.Forms.Application.DoEvents()
@@ -1609,13 +1602,12 @@ L0:
     ''' </summary>
     Private Sub H_ReachACT()
         Dim RchPtJDG As Boolean
-        Dim vv As Long
 
         If StpReachsyu = 4 Then
-            vv = H_PicRchSet(TSdx, TSdx2)
+            Call H_PicRchSet(TSdx, TSdx2)
         End If
         If StpReachsyu = 5 Then
-            vv = H_PicRchSet3(TSdx2, TSdx, TSdx3)
+            Call H_PicRchSet3(TSdx2, TSdx, TSdx3)
         End If
         PreNMX = TSdx
         NMX = TSdx2
@@ -1647,7 +1639,7 @@ L0:
                         End If
                         Me.PXC1.Left = -Vdat2(SDX)
                         NTop2 = -Vdat2(SDX)
-                        vv = TMwaitMM(300)
+                        Call TMwaitMM(300)
                         Me.PXC1.Visible = True
                         Me.PIC2.Visible = False
                     Case 5
@@ -1659,7 +1651,7 @@ L0:
                         End If
                         Me.PXC1.Left = -Vdat2(SDX)
                         NTop2 = -Vdat2(SDX)
-                        vv = TMwaitMM(300)
+                        Call TMwaitMM(300)
                         Me.PXC1.Visible = True
                         Me.PIC2.Visible = False
                 End Select
@@ -1670,7 +1662,7 @@ L0:
                     If RchPtJDG = True Then Exit Do
                     System.Windows.Forms.Application.DoEvents()
                 Loop
-                vv = TMwaitMM(300)
+                Call TMwaitMM(300)
                 Call SndSTP()
                 Call SndGO(Kcnt2(SDX) + 1)
                 Exit Do
@@ -1722,9 +1714,8 @@ L0:
         H_ReachPt1 = False
         Do
             If FcEnd = True Then Exit Function
-            Dim Wt_Added As Long
             If GReach7 > 0 Then
-                Wt_Added = TMwaitMM(GReach7)
+                Call TMwaitMM(GReach7)
             End If
             If DrmForw = 2 Then
                 Nsabun = H_DrmSabun(N2, 0)
@@ -1803,7 +1794,6 @@ L0:
     ''' drops to 2 and 1.
     ''' </summary>
     Private Function H_ReachPt2(ByVal N1 As Integer, ByVal N2 As Integer, ByVal HFStop As Boolean) As Boolean
-        Dim Wt_Added As Long
         Dim IPT3 As Integer
         Dim IPT4 As Integer
         Dim IPT5 As Integer
@@ -1829,7 +1819,7 @@ L0:
             End If
 
             If GReach8 > 0 Then
-                Wt_Added = TMwaitMM(GReach8)
+                Call TMwaitMM(GReach8)
             End If
 
             Dim waku As Long
@@ -1909,9 +1899,8 @@ L0:
         H_ReachPt3 = False
         Do
             If FcEnd = True Then Exit Function
-            Dim Wt_Added As Long
             If GReach7 > 0 Then
-                Wt_Added = TMwaitMM(GReach7)
+                Call TMwaitMM(GReach7)
             End If
             If DrmForw = 2 Then
                 Nsabun = H_DrmSabun(N2, 1)
@@ -1988,7 +1977,6 @@ L0:
     ''' view (Top = -1 - GAM_H2) and ends by putting it back there.
     ''' </summary>
     Private Function H_ReachPt5(ByVal RStop As Boolean, ByVal LStop As Boolean) As Boolean
-        Dim Wt_Added As Long
         Dim IPT3 As Integer
         Dim IPT4 As Integer
         Dim IPT5 As Integer
@@ -2013,7 +2001,7 @@ L0:
                 Exit Function
             End If
             If GReach8 > 0 Then
-                Wt_Added = TMwaitMM(GReach8)
+                Call TMwaitMM(GReach8)
             End If
             Dim waku As Long
             waku = waku + 1
