@@ -1568,8 +1568,7 @@ ENDS:
     End Sub
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
-        Dim REN As Boolean
-        REN = ReachPt1(3, 3)
+        Call ReachPt1(3, 3)
     End Sub
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click

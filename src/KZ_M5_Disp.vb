@@ -145,11 +145,6 @@ Public Class KZ_M5_Disp
         ElseIf Me.PicBack.Visible = False Then
             Exit Sub
         Else
-            Dim p As Point = MousePosition
-            Dim i, j As Single
-            Dim drm As Short
-            i = p.X
-            j = p.Y
             If AtaTxt = True Then
                 AtaTxt = False
             Else
@@ -983,12 +978,8 @@ L0:
             If GReach6 > 0 Then
                 Call TMwaitMM(GReach6)
             End If
-            Dim waku As Long
-            waku = waku + 1
             Dim wRight As Long
-            Dim wLeft As Long
             wRight = Mleft + GAM_W2
-            wLeft = Mleft
             Select Case DrmActLevel2
                 Case 1
                     If Madd > -IPT3 Then
@@ -1175,8 +1166,6 @@ L0:
             If GReach6 > 0 Then
                 Call TMwaitMM(GReach6)
             End If
-            Dim waku As Long
-            waku = waku + 1
             Dim wRight As Long
             Dim wLeft As Long
             wRight = Mleft + 2 * GAM_W2
@@ -1822,12 +1811,8 @@ L0:
                 Call TMwaitMM(GReach8)
             End If
 
-            Dim waku As Long
-            waku = waku + 1
             Dim wRight As Long
-            Dim wLeft As Long
             wRight = Mleft + GAM_H2
-            wLeft = Mleft
             Select Case DrmActLevel2
                 Case 1
                     If Madd > -IPT4 Then
@@ -2003,8 +1988,6 @@ L0:
             If GReach8 > 0 Then
                 Call TMwaitMM(GReach8)
             End If
-            Dim waku As Long
-            waku = waku + 1
             Dim wRight As Long
             Dim wLeft As Long
             wRight = Mleft + 2 * GAM_H2
@@ -2340,11 +2323,6 @@ L0:
         ElseIf Me.PicBack.Visible = False Then
             Exit Sub
         End If
-        Dim p As Point = MousePosition
-        Dim i, j As Single
-        Dim drm As Short
-        i = p.X
-        j = p.Y
         If e.Button = MouseButtons.Left And DisPlayMode >= 2 And DRMACT = False Then
             If StartFlg = False Then
                 StartFlg = True

@@ -148,13 +148,12 @@ Public Class k_tr43
     End Function
 
     Private Sub PIC1_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles PIC1.MouseMove
-        Dim rz As Boolean
         mouseDragPosition = e.Location : Dim X As Integer = e.X, Y As Integer = e.Y
         'エッジ
         If Not isMouseDown Then SZFLG = CSSet(X, Y, x1, y1, 3, w1, h1)
         ' Only corners snap to the diagonal. A middle drag (5) moves freely.
         If isMouseDown And SZFLG <= 4 Then
-            rz = XYSabun(X, Y, x1, y1, w1, h1, SZFLG)
+            Call XYSabun(X, Y, x1, y1, w1, h1, SZFLG)
         End If
         LB1.Text = SZFLG : LB2.Text = msStartP.X & " " & msStartP.Y
         PIC1.Invalidate()
