@@ -799,7 +799,6 @@ ERR00:
     ''' 3 to 10 bring cell TSdx exactly to the window top, and level 11 ends the loop.
     ''' </summary>
     Private Sub DrmMovAct()
-        Dim W As Long
         Dim KOSA As Long
 
         Do
@@ -1110,7 +1109,6 @@ ERR00:
     ''' </summary>
     Private Function ReachPt1(ByVal N1 As Integer, ByVal N2 As Integer) As Boolean
 
-        Dim W As Long
         Dim KOSA As Long
         Dim RET As Boolean = False
 
@@ -1200,7 +1198,6 @@ ENDS1:
     Private Function ReachPt2(ByVal N1 As Integer, ByVal N2 As Integer, ByVal HFStop As Boolean) As Boolean
         '-------------------------------------------------------リーチ確定　横
 
-        Dim W As Long
         Dim KOSA As Long
         Dim RET As Boolean = False
 
@@ -1229,7 +1226,6 @@ ENDS1:
             End If
 
             If GReach6 > 0 Then Call TMwaitMM(GReach6)
-            W = W + 1
 
             ' KOSA is the distance left to -GAM_W2, where the second cell fills the window.
             KOSA = Mleft + GAM_W2
@@ -1301,7 +1297,6 @@ ENDS:
     ''' </summary>
     Private Function ReachPt3(ByVal N1 As Integer, ByVal N2 As Integer) As Boolean
 
-        Dim W As Long
         Dim KOSA As Long
         Dim RET As Boolean = False
 
@@ -1394,7 +1389,6 @@ ENDS1:
     ''' to 1 within MaxS3. DrmSizePt 100 gives 20, 40 and 10, with floors of 2, 10 and 5.
     ''' </summary>
     Private Function ReachPt5(ByVal RStop As Boolean, ByVal LStop As Boolean) As Boolean  '--------リーチ止まり確定　横
-        Dim W As Long
 
         Dim KOSA As Long
         Dim KOSB As Long
@@ -1428,7 +1422,6 @@ ENDS1:
                 GoTo ENDS
             End If
             If GReach6 > 0 Then Call TMwaitMM(GReach6)
-            W = W + 1
 
             ' KOSA is the distance left to Mleft = -2 * GAM_W2 and KOSB the distance left to
             ' -GAM_W2.
@@ -1990,7 +1983,6 @@ ENDS:
     ''' </summary>
     Private Sub H_DrmMovAct()
         Dim Cho As Long
-        Dim W As Long
         Dim KOSA As Long
 
         If PXC1.Visible = False Then
@@ -2207,7 +2199,6 @@ ENDS:
     ''' </summary>
     Private Function H_ReachPt1(ByVal N1 As Integer, ByVal N2 As Integer) As Boolean
 
-        Dim W As Long
         Dim KOSA As Long
         Dim RET As Boolean = False
 
@@ -2294,7 +2285,6 @@ ENDS1:
     ''' </summary>
     Private Function H_ReachPt2(ByVal N1 As Integer, ByVal N2 As Integer, ByVal HFStop As Boolean) As Boolean  '横　間延び
 
-        Dim W As Long
         Dim KOSA As Long
         Dim RET As Boolean = False
 
@@ -2324,7 +2314,6 @@ ENDS1:
                 GoTo ENDS
             End If
             If GReach8 > 0 Then Call TMwaitMM(GReach8)
-            W += 1
 
             KOSA = Mleft + GAM_H2
             Select Case DrmActLevel2
@@ -2398,7 +2387,6 @@ ENDS:
     ''' </summary>
     Private Function H_ReachPt3(ByVal N1 As Integer, ByVal N2 As Integer) As Boolean
 
-        Dim W As Long
         Dim KOSA As Long
         Dim RET As Boolean = False
 
@@ -2485,7 +2473,6 @@ ENDS1:
     ''' </summary>
     Private Function H_ReachPt5(ByVal RStop As Boolean, ByVal LStop As Boolean) As Boolean   '横　戻り抜き
 
-        Dim W As Long
 
         Dim KOSA As Long
         Dim KOSB As Long
@@ -2518,7 +2505,6 @@ ENDS1:
                 GoTo ENDS
             End If
             If GReach8 > 0 Then Call TMwaitMM(GReach8)
-            W += 1
 
             KOSA = Mleft + 2 * GAM_H2
             KOSB = Mleft + GAM_H2
