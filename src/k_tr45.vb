@@ -182,7 +182,7 @@ Public Class k_tr45
     ''' Handles OP3. The notice appears only when OP3 is checked while WakuUse is 0 or 1. Setting 2
     ''' stops it from repeating, and a stored 2 loaded by DL_DATA never shows it.
     ''' </summary>
-    Private Sub OP2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OP3.CheckedChanged
+    Private Sub OP3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OP3.CheckedChanged
         If WakuUse <= 1 And OP3.Checked Then
             Dim pwr As String
             pwr = "点滅はＣＰＵのパワーを必要とします。"
@@ -300,7 +300,7 @@ L0:
         WakuUse = 0
     End Sub
 
-    Private Sub OP2_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OP2.CheckedChanged
+    Private Sub OP2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OP2.CheckedChanged
         WakuUse = 1
     End Sub
 

@@ -329,7 +329,7 @@ Err01:
 
     End Sub
 
-    Private Sub S_spb_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub k_tr5_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         If BackImg IsNot Nothing Then BackImg.Dispose()
         Dispose()
 
@@ -343,7 +343,7 @@ Err01:
         ChgYY = Fix(GamKei2 * y)
     End Function
 
-    Private Sub S_spb_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub k_tr5_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Cnt5 = 0
         Cnt6 = 0
