@@ -179,8 +179,8 @@ Public Class k_tr45
     End Sub
 
     ''' <summary>
-    ''' Handles OP3. The notice appears only when OP3 is checked while WakuUse is 0 or 1. Setting 2
-    ''' stops it from repeating, and a stored 2 loaded by DL_DATA never shows it.
+    ''' The notice appears only when OP3 is checked while WakuUse is 0 or 1. Setting 2 stops it from
+    ''' repeating, and a stored 2 loaded by DL_DATA never shows it.
     ''' </summary>
     Private Sub OP3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OP3.CheckedChanged
         If WakuUse <= 1 And OP3.Checked Then
