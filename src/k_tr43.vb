@@ -144,7 +144,7 @@ Public Class k_tr43
                 '右下基準
                 Y2 = h1 * (x1 + w1 - x) / w1 : newY = y1 + h1 - Int(Y2) : newX = x
         End Select
-        Cursor.Position = New Point(newX, newY) : XYSabun = 1
+        XYSabun = 1 : If Cursor.Position <> New Point(newX, newY) Then Cursor.Position = New Point(newX, newY)
     End Function
 
     Private Sub PIC1_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles PIC1.MouseMove

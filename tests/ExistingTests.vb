@@ -193,6 +193,29 @@ Public Class ExistingTests
     End Sub
 
     <Fact>
+    Public Sub DrumPlaceDialogCornerDragResizesAndSettles()
+        Ui.Fresh()
+        kzmain.DrmSizeCH = True : kzmain.DrmItchX = 100 : kzmain.DrmItchY = 100 : kzmain.DrmSizeXW = 64 : kzmain.DrmSizeXH = 64
+        Dim f As New k_tr43
+        Dim moves As Integer
+        Dim mouse = Sub(name As String, b As MouseButtons, x As Integer, y As Integer) GetType(Control).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.PIC1, {New MouseEventArgs(b, 0, x, y, 0)})
+        Ui.Dialog(f, Sub()
+                         ' The lower right corner is dragged 40 pixels down and right.
+                         mouse("OnMouseMove", MouseButtons.None, 164, 164)
+                         mouse("OnMouseDown", MouseButtons.Left, 164, 164)
+                         mouse("OnMouseMove", MouseButtons.Left, 204, 204)
+                         AddHandler f.PIC1.MouseMove, Sub() moves += 1
+                         For n = 1 To 20
+                             Application.DoEvents()
+                             Threading.Thread.Sleep(50)
+                         Next
+                         mouse("OnMouseUp", MouseButtons.Left, 204, 204)
+                     End Sub)
+        Assert.InRange(moves, 0, 2)
+        Assert.Equal(104, kzmain.DrmSizeXW)
+    End Sub
+
+    <Fact>
     Public Sub HelpHandsThePdfToTheInterpreter()
         Ui.Fresh()
         Dim script = Path.Combine(AppDir, "comspec_test.sh")
